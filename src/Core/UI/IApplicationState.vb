@@ -1,0 +1,16 @@
+Namespace Core.UI
+
+    ''' <summary>
+    ''' The state object held in IApplicationContext.CurrentApplicationState and refreshed through
+    ''' UpdateUI.
+    ''' </summary>
+    Public Interface IApplicationState
+
+        Property ApplicationTitle As String
+
+
+        Sub UpdateUI()
+
+    End Interface
+
+End Namespace

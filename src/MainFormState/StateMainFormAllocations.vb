@@ -1,0 +1,78 @@
+Imports Quarara.FPAnalysis.Core
+Imports C1.Win.C1DynamicHelp
+Imports C1.Win.C1Sizer
+Imports Quarara.FPAnalysis.Domain
+Imports Csla
+Imports Csla.Core
+
+Namespace MainFormState
+    ''' <summary>
+    ''' Shows the allocations panel. The savable flag for ContentControl follows the loaded
+    ''' AllocationsSectionDetail, and allocation sums are recalculated on every refresh.
+    ''' </summary>
+    Public Class StateMainFormAllocations
+        Inherits FPAnalysisStateMainForm
+
+        Private WithEvents StateSection As BusinessBase(Of AllocationsSectionDetail)
+        Dim MapItemState As New MapItem
+
+        ''' <summary>
+        ''' ContentControl must be set before InitializeTaskGuide, which attaches the help topic to
+        ''' it. The panel starts as not savable.
+        ''' </summary>
+        Public Sub New(stateForm As Core.UI.IMainForm, contentControl As Control)
+            Me.StateForm = stateForm
+            Me.ContentControl = contentControl
+            CType(stateForm, IFPAnalysisMainForm)(ContentControl) = False
+            InitializeTaskGuide()
+
+        End Sub
+
+        Private Sub InitializeTaskGuide()
+            MapItemState.HelpTopicTrigger = HelpTopicTrigger.Click
+            MapItemState.ItemType = MapItemType.Normal
+            MapItemState.ShowDefaultTopicFirst = False
+            MapItemState.UIElement = ContentControl
+            MapItemState.Url = "Documents/reportingallocations.htm"
+            MapItemState.UseDefaultTrigger = True
+
+            CType(StateForm, IFPAnalysisMainForm).ApplicationTaskGuide.SetHelpTopic(ContentControl, MapItemState)
+        End Sub
+
+        Public Overrides Sub UpdateUI()
+            MyBase.UpdateUI()
+            If StateSection Is Nothing Then
+                ' Fetched only when not already held. It stays Nothing if no section is loaded,
+                ' which leaves the savable flag at its last value.
+                StateSection = CType(StateForm, IFPAnalysisMainForm).ApplicationState.GetSection(Of AllocationsSectionDetail)()
+            End If
+            With CType(StateForm, Form)
+                .SuspendLayout()
+                ContentControl.Visible = True
+                If StateSection IsNot Nothing Then
+                    CType(StateForm, IFPAnalysisMainForm)(ContentControl) = StateSection.IsSavable
+                End If
+                ' Runs inside the suspended layout, so the totals refresh together with the panel.
+                CType(StateForm, IFPAnalysisMainForm).CalculateAllocationSums()
+                .ResumeLayout()
+            End With
+
+        End Sub
+
+        Private Sub StateSection_PropertyChanged(sender As Object, e As System.ComponentModel.PropertyChangedEventArgs) Handles StateSection.PropertyChanged
+            If StateSection IsNot Nothing Then
+                CType(StateForm, IFPAnalysisMainForm)(ContentControl) = StateSection.IsSavable
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' Assigning Nothing to the WithEvents field unhooks these handlers, so the next UpdateUI
+        ''' fetches the section again.
+        ''' </summary>
+        Private Sub StateSection_Saved(sender As Object, e As Csla.Core.SavedEventArgs) Handles StateSection.Saved
+            StateSection = Nothing
+        End Sub
+
+    End Class
+
+End Namespace

@@ -35,11 +35,6 @@ Partial Public Class RibbonFormMain
 #End Region
 
 #Region " Interface Properites "
-  ''' <summary>
-  ''' IFPAnalysisMainForm must inherit IMainForm, or these Implements clauses would not compile.
-  ''' </summary>
-  Property BaseApplicationContext As IApplicationContext Implements IMainForm.ApplicationContext
-  Property FormState As IMainFormState Implements IMainForm.FormState
 
 #End Region
 End Class

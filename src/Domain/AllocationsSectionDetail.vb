@@ -683,6 +683,7 @@ Namespace Domain
           ' The fetched justification list gets the same factory so that it can save itself later,
           ' when UpdateChildren runs during an update.
           SectionJustifications.SetDalFactory(DetailDalFactory)
+          SectionJustifications.SetParentKeys(ReportID, SectionType)
         End Using
 
       End Using

@@ -17,6 +17,8 @@ Namespace Core.UI
 
         ReadOnly Property IsInitialized As Boolean
 
+        ReadOnly Property ApplicationTitle As String
+
 
         Property CurrentApplicationState As IApplicationState
 

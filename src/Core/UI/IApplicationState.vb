@@ -8,6 +8,8 @@ Namespace Core.UI
 
         Property ApplicationTitle As String
 
+        ReadOnly Property StateContext As IApplicationContext
+
 
         Sub UpdateUI()
 

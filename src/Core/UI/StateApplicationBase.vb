@@ -24,7 +24,7 @@ Namespace Core.UI
       Throw New ArgumentNullException("context", "context parameter can not be empty.")
     End Sub
 
-    Public Overridable ReadOnly Property StateContext As IApplicationContext
+    Public Overridable ReadOnly Property StateContext As IApplicationContext Implements IApplicationState.StateContext
       Get
         Return StateApplicationContext
       End Get

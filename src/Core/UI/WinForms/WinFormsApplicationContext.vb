@@ -135,7 +135,7 @@ Namespace Core.UI.WinForms
     ''' <summary>
     ''' Empty unless overridden. States copy this value when they are constructed.
     ''' </summary>
-    Public Overridable ReadOnly Property ApplicationTitle As String
+    Public Overridable ReadOnly Property ApplicationTitle As String Implements IApplicationContext.ApplicationTitle
       Get
         Return String.Empty
       End Get

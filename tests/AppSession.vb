@@ -1,0 +1,71 @@
+Imports Quarara.FPAnalysis.ApplicationState
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The program as Sub Main builds it (Program.Start, without the message loop) over a fresh
+''' database file.
+''' </summary>
+Public Class AppSession
+  Implements IDisposable
+
+  Public ReadOnly File As String = TestDatabase.Create()
+  Public ReadOnly Context As FPAnalysisApplicationContext = Program.Start()
+
+  Public ReadOnly Property Form As RibbonFormMain
+    Get
+      Return DirectCast(Context.MainForm, RibbonFormMain)
+    End Get
+  End Property
+
+  Public ReadOnly Property State As IFPAnalysisApplicationState
+    Get
+      Return Context.MainForm.ApplicationState
+    End Get
+  End Property
+
+  ''' <summary>
+  ''' Picks region, agency, reservation and year through the selection dialog's selector, as the
+  ''' dialog's own handlers do; an empty year keeps the preselected latest one.
+  ''' </summary>
+  Public Function Choose(region As String, agency As String, reservation As String, Optional year As String = "") As OrganizationSelector
+    Using dialog As New RibbonFormOrganizationSelection With {.OrganizationSelector = New OrganizationSelector(Context)}
+      dialog.Show()
+      Application.DoEvents()
+      With dialog.OrganizationSelector
+        .SetSelectedRegion(region)
+        .SetSelectedAgency(agency)
+        .SetSelectedReservation(reservation)
+        If year <> "" Then .SetSelectedReportPeriod(year)
+      End With
+      dialog.Close()
+      Return dialog.OrganizationSelector
+    End Using
+  End Function
+
+  ''' <summary>Opens the database and loads the chosen report into the application state.</summary>
+  Public Sub LoadReport(region As String, agency As String, reservation As String, Optional year As String = "")
+    State.OpenDataSource(File)
+    Dim selector = Choose(region, agency, reservation, year)
+    State.SelectedOrganization = selector.SelectedOrganization
+    State.SelectedPeriod = selector.SelectedPeriod
+    State.LoadFPAReport()
+  End Sub
+
+  ''' <summary>Calls one of the main form's own (private) event handlers.</summary>
+  Public Sub Handle(handler As String, sender As Object)
+    GetType(RibbonFormMain).GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+      Invoke(Form, {sender, EventArgs.Empty})
+    Application.DoEvents()
+  End Sub
+
+  Public Function Scalar(sql As String) As Object
+    Return TestDatabase.Scalar(File, sql)
+  End Function
+
+  Public Sub Dispose() Implements IDisposable.Dispose
+    Form.Dispose()
+    Context.Dispose()
+  End Sub
+
+End Class

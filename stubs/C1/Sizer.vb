@@ -72,15 +72,11 @@ Namespace C1.Win.C1Sizer
       If _init Then Return
       AssignCells()
       Dim rb = Bands(_rows, ClientSize.Height), cb = Bands(_cols, ClientSize.Width)
-      Dim moved = False
       For Each c As Control In Controls
         Dim s = _cells(c)
         Dim x = cb(2 * s.X), y = rb(2 * s.Y)
-        Dim r As New Rectangle(x, y, cb(2 * s.Right - 1) - x, rb(2 * s.Bottom - 1) - y)
-        If c.Bounds <> r Then c.Bounds = r : moved = True
+        c.SetBounds(x, y, cb(2 * s.Right - 1) - x, rb(2 * s.Bottom - 1) - y)
       Next
-      ' Repaint all: moved children may otherwise keep stale pixels on X11.
-      If moved Then Invalidate(True)
     End Sub
 
     Protected Overrides Sub OnControlRemoved(e As ControlEventArgs)

@@ -59,6 +59,31 @@ Public Class AppSession
     Application.DoEvents()
   End Sub
 
+  ''' <summary>One of the main form's private controls (designer fields).</summary>
+  Public Function Control(Of T)(name As String) As T
+    Return DirectCast(GetType(RibbonFormMain).GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Form), T)
+  End Function
+
+  ''' <summary>
+  ''' Answers the next modal window whose type name is given (a dialog of the program, or Mono's
+  ''' MessageBoxForm) from a timer, as a user would once it is shown.
+  ''' </summary>
+  Public Shared Sub WhenShown(typeName As String, answer As Action(Of Form))
+    Dim timer As New Timer With {.Interval = 50}
+    AddHandler timer.Tick, Sub()
+                             Dim shown = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = typeName AndAlso f.Visible)
+                             If shown Is Nothing Then Return
+                             timer.Stop()
+                             answer(shown)
+                           End Sub
+    timer.Start()
+  End Sub
+
+  ''' <summary>Clicks the button with this text on a message box.</summary>
+  Public Shared Sub Click(box As Form, text As String)
+    box.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
+  End Sub
+
   Public Function Scalar(sql As String) As Object
     Return TestDatabase.Scalar(File, sql)
   End Function

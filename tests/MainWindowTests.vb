@@ -1,0 +1,70 @@
+Imports C1.Win.C1Ribbon
+
+Public Class MainWindowTests
+  Implements IDisposable
+
+  Private ReadOnly App As New AppSession()
+
+  Public Sub New()
+    App.Form.Show()
+    Application.DoEvents()
+  End Sub
+
+  Public Sub Dispose() Implements IDisposable.Dispose
+    App.Dispose()
+  End Sub
+
+  <Fact>
+  Public Sub StartShowsDatabaseUnavailableWithTabsAndMenuItemsDisabled()
+    Assert.Equal("Database Unavailable", App.Form.MainStatusDataSourceName)
+    Assert.Equal("FP Analysis", App.Form.Text)
+    Assert.False(App.Form.ApplicationMenuSelectOrganization.Enabled)
+    Assert.False(App.Form.ApplicationMenuSpecifyContact.Enabled)
+    Assert.Equal({"Statistics", "Allocations", "Staffing", "Needs", "Training", "Retirements"},
+                 App.Form.ApplicationTabs.Cast(Of RibbonTab).Select(Function(t) t.Text))
+    Assert.All(App.Form.ApplicationTabs.Cast(Of RibbonTab), Sub(t) Assert.False(t.Enabled))
+    Assert.Equal("Documents/Introduction.htm", App.Form.ApplicationTaskGuide.CurrentTopic)
+  End Sub
+
+  <Fact>
+  Public Sub ChoosingADatabaseShowsItsNameAndEnablesSelectOrganization()
+    App.State.OpenDataSource(App.File)
+    App.State.UpdateUI()
+    Assert.Equal(Path.GetFileName(App.File), App.Form.MainStatusDataSourceName)
+    Assert.Equal(App.File, App.Form.MainStatusDataSourceToolTip)
+    Assert.Equal("Select reporting organization", App.Form.MainStatusSelectedOrganization)
+    Assert.True(App.Form.ApplicationMenuSelectOrganization.Enabled)
+    Assert.False(App.Form.ApplicationMenuSpecifyContact.Enabled)
+  End Sub
+
+  <Fact>
+  Public Sub ChoosingATextFileLeavesTheDatabaseUnavailable()
+    Dim text = Path.GetTempFileName()
+    IO.File.WriteAllText(text, "not a database")
+    App.State.OpenDataSource(text)
+    App.State.UpdateUI()
+    Assert.Equal("Database Unavailable", App.Form.MainStatusDataSourceName)
+    Assert.False(App.Form.ApplicationMenuSelectOrganization.Enabled)
+  End Sub
+
+  <Fact>
+  Public Sub ChoosingATabShowsItsPanelAndHidesThePreviousOne()
+    App.Handle("OnRibbonTabSelectTab", App.Control(Of RibbonTab)("RibbonTabStaffing"))
+    Assert.True(App.Control(Of Panel)("PanelStaffingContents").Visible)
+    Assert.False(App.Control(Of Panel)("PanelStatisticsContents").Visible)
+    Assert.False(App.Control(Of Panel)("PanelStaffingContents").Enabled)
+  End Sub
+
+  <Fact>
+  Public Sub ExitAsksAndNoKeepsTheWindow()
+    Dim asked As String = Nothing
+    AppSession.WhenShown("MessageBoxForm", Sub(box)
+                                             asked = box.Text
+                                             AppSession.Click(box, "No")
+                                           End Sub)
+    App.Handle("RibbonButtonAppMenuExit_Click", Nothing)
+    Assert.Equal("FPAnalysis", asked)
+    Assert.True(App.Form.Visible)
+  End Sub
+
+End Class

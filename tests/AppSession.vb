@@ -59,9 +59,13 @@ Public Class AppSession
     Application.DoEvents()
   End Sub
 
-  ''' <summary>One of the main form's private controls (designer fields).</summary>
+  ''' <summary>One of a form's private controls (designer fields).</summary>
+  Public Shared Function Member(Of T)(owner As Object, name As String) As T
+    Return DirectCast(owner.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(owner), T)
+  End Function
+
   Public Function Control(Of T)(name As String) As T
-    Return DirectCast(GetType(RibbonFormMain).GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Form), T)
+    Return Member(Of T)(Form, name)
   End Function
 
   ''' <summary>

@@ -1,0 +1,119 @@
+Imports C1.Win.C1Input
+Imports C1.Win.C1InputPanel
+Imports C1.Win.C1Ribbon
+
+Public Class DialogTests
+  Implements IDisposable
+
+  Private ReadOnly App As New AppSession()
+
+  Public Sub New()
+    App.Form.Show()
+    Application.DoEvents()
+    App.State.OpenDataSource(App.File)
+    App.State.UpdateUI()
+  End Sub
+
+  Public Sub Dispose() Implements IDisposable.Dispose
+    App.Dispose()
+  End Sub
+
+  ''' <summary>Answers the selection dialog with these choices and the named button.</summary>
+  Private Sub SelectOrganization(region As String, agency As String, reservation As String, button As String)
+    AppSession.WhenShown("RibbonFormOrganizationSelection",
+      Sub(dialog)
+        With DirectCast(dialog, RibbonFormOrganizationSelection).OrganizationSelector
+          .SetSelectedRegion(region)
+          .SetSelectedAgency(agency)
+          .SetSelectedReservation(reservation)
+        End With
+        AppSession.Member(Of C1Button)(dialog, button).PerformClick()
+      End Sub)
+    App.Handle("RibbonButtonAppMenuSelectOrganization_Click", Nothing)
+  End Sub
+
+  Private Function TabsEnabled() As Boolean
+    Return App.Form.ApplicationTabs.Cast(Of RibbonTab).All(Function(t) t.Enabled)
+  End Function
+
+  <Fact>
+  Public Sub SelectingAReservationLoadsItsLatestReport()
+    SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "C1ButtonOk")
+    Assert.Equal("Cedar River", App.Form.MainStatusSelectedOrganization)
+    Assert.Equal("2024", App.Form.MainStatusSelectedPeriod)
+    Assert.True(TabsEnabled())
+    Assert.True(App.Form.ApplicationMenuSpecifyContact.Enabled)
+    Assert.Equal(1100D, App.Control(Of InputNumericBox)("numTribalTrustAcres").Value)
+  End Sub
+
+  <Fact>
+  Public Sub ChoosingAnotherRegionClearsTheAgencyAndReservationLists()
+    Dim agencies As String() = Nothing, reservations = -1, selected = True
+    AppSession.WhenShown("RibbonFormOrganizationSelection",
+      Sub(dialog)
+        Dim selection = DirectCast(dialog, RibbonFormOrganizationSelection)
+        With selection.OrganizationSelector
+          .SetSelectedRegion("Northwest")
+          .SetSelectedAgency("Cedar Agency")
+          .SetSelectedReservation("Cedar River")
+          .SetSelectedRegion("Southwest")
+          selected = .OrganizationIsSelected
+        End With
+        agencies = selection.AgencyComboBox.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray()
+        reservations = selection.ReservationComboBox.Items.Count
+        AppSession.Member(Of C1Button)(dialog, "C1ButtonCancel").PerformClick()
+      End Sub)
+    App.Handle("RibbonButtonAppMenuSelectOrganization_Click", Nothing)
+    Assert.Equal({"Mesa Agency"}, agencies)
+    Assert.Equal(0, reservations)
+    Assert.False(selected)
+  End Sub
+
+  <Fact>
+  Public Sub CancelChangesNothing()
+    SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "C1ButtonCancel")
+    Assert.Equal("Select reporting organization", App.Form.MainStatusSelectedOrganization)
+    Assert.False(TabsEnabled())
+  End Sub
+
+  <Fact>
+  Public Sub AReservationWithNoReportShowsTheLoadErrorAndKeepsTheTabsDisabled()
+    Dim title As String = Nothing
+    AppSession.WhenShown("MessageBoxForm", Sub(box)
+                                             title = box.Text
+                                             AppSession.Click(box, "OK")
+                                           End Sub)
+    SelectOrganization("Northwest", "Cedar Agency", "Bear Creek", "C1ButtonOk")
+    Assert.Equal("Load Report Error", title)
+    Assert.False(TabsEnabled())
+  End Sub
+
+  ''' <summary>Opens Specify Contact on the loaded report, edits the phone and answers.</summary>
+  Private Function EditPhone(button As String) As String
+    App.LoadReport("Northwest", "Cedar Agency", "Cedar River")
+    Dim shown As String = Nothing
+    AppSession.WhenShown("RibbonFormSpecifyContact",
+      Sub(dialog)
+        shown = AppSession.Member(Of InputTextBox)(dialog, "txtContactName").BoundValue & " " &
+                AppSession.Member(Of C1.Win.C1DynamicHelp.C1DynamicHelp)(dialog, "C1DynamicHelpTaskGuide").CurrentTopic
+        AppSession.Member(Of InputTextBox)(dialog, "txtPhone").BoundValue = "555-0199"
+        AppSession.Member(Of C1Button)(dialog, button).PerformClick()
+      End Sub)
+    App.Handle("RibbonButtonAppMenuSpecifyContact_Click", Nothing)
+    Return shown
+  End Function
+
+  <Fact>
+  Public Sub SpecifyContactShowsTheContactAndOkSavesTheEdit()
+    Assert.Equal("Ben Cruz Documents/generalcontact.htm", EditPhone("C1ButtonOk"))
+    Assert.Equal("555-0199", App.Scalar("SELECT Phone FROM Reports WHERE Id = 2"))
+    Assert.Equal("555-0199", App.State.GetFPAReportInformation("R101").Phone)
+  End Sub
+
+  <Fact>
+  Public Sub SpecifyContactCancelDiscardsTheEdit()
+    EditPhone("C1ButtonCancel")
+    Assert.Equal("555-0102", App.Scalar("SELECT Phone FROM Reports WHERE Id = 2"))
+  End Sub
+
+End Class

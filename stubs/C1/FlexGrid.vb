@@ -191,6 +191,7 @@ Namespace C1.Win.C1FlexGrid
     Private _columnInfo As String
     Private _groups As New List(Of GroupDescription)
     Private _keys As New Dictionary(Of Object, String)
+    Private ReadOnly _items As New List(Of Object)
     Private _init, _loading, _adding, _pending As Boolean
 
     Public Event BeforeAddRow(sender As Object, e As RowColEventArgs)
@@ -272,6 +273,12 @@ Namespace C1.Win.C1FlexGrid
         _source = value
         _list = If(TryCast(value, IList), TryCast(TryCast(value, IListSource)?.GetList(), IList))
         If TypeOf _list Is IBindingList Then AddHandler DirectCast(_list, IBindingList).ListChanged, AddressOf OnListChanged
+        Dim bs = TryCast(value, BindingSource), member = bs?.DataMember
+        ' Mono drops a DataMember set during initialization when the DataSource follows; .NET keeps it.
+        If bs IsNot Nothing Then AddHandler bs.DataMemberChanged,
+          Sub(s, e)
+            If bs.DataMember <> "" Then member = bs.DataMember Else If _init AndAlso member <> "" AndAlso bs.DataSource IsNot Nothing Then bs.DataMember = member
+          End Sub
         Changed()
       End Set
     End Property
@@ -351,10 +358,12 @@ Namespace C1.Win.C1FlexGrid
       _loading = True
       _view.Rows.Clear()
       _keys.Clear()
+      _items.Clear()
       If _list IsNot Nothing AndAlso _view.Columns.Count > 0 Then
         Dim items As New List(Of Object)
         For Each item In _list
           _keys(item) = LayoutKey(item)
+          _items.Add(item)
           If Shown(item) Then items.Add(item)
         Next
         AddGroups(items, 0)
@@ -431,6 +440,15 @@ Namespace C1.Win.C1FlexGrid
         End If
         If _view.IsCurrentCellInEditMode Then Return
       End If
+      ' Mono's child BindingSource resets (and reports new descriptors) on each change of its parent,
+      ' even mid-edit: the same items in the same layout only refresh their rows.
+      If (e.ListChangedType = ListChangedType.Reset OrElse e.ListChangedType >= ListChangedType.PropertyDescriptorAdded) AndAlso _list.Cast(Of Object)().SequenceEqual(_items) AndAlso
+         _items.All(Function(i) _keys.ContainsKey(i) AndAlso _keys(i) = LayoutKey(i)) Then
+        For Each r As DataGridViewRow In _view.Rows
+          If r.Tag IsNot Nothing AndAlso _keys.ContainsKey(r.Tag) Then Fill(r)
+        Next
+        Return
+      End If
       Rebuild()
     End Sub
 
@@ -450,6 +468,7 @@ Namespace C1.Win.C1FlexGrid
       row.Tag = item
       row.HeaderCell.Value = Nothing
       _keys(item) = LayoutKey(item)
+      _items.Add(item)
       Fill(row)
       BeginInvoke(New MethodInvoker(Sub() If _view.Rows.Count = 0 OrElse _view.Rows(_view.Rows.Count - 1).Tag IsNot NewRowTag Then AddNewRow()))
     End Sub
@@ -502,13 +521,19 @@ Namespace C1.Win.C1FlexGrid
       End Using
     End Sub
 
-    ''' <summary>Enter moves across when KeyActionEnter is MoveAcross.</summary>
+    ''' <summary>Enter moves across when KeyActionEnter is MoveAcross; any click focuses.</summary>
     Private Class FlexView
       Inherits DataGridView
       Private ReadOnly _owner As C1FlexGrid
 
       Public Sub New(owner As C1FlexGrid)
         _owner = owner
+      End Sub
+
+      ' Mono focuses only on cell clicks; a row header click must take the keys (Delete) too.
+      Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+        If Not ContainsFocus Then Focus()
+        MyBase.OnMouseDown(e)
       End Sub
 
       Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean

@@ -132,6 +132,7 @@ Namespace C1.Win.C1InputPanel
       AddHandler c.KeyUp, Sub(s, e) RaiseEvent KeyUp(Me, e)
       AddHandler c.KeyDown, Sub(s As Object, e As KeyEventArgs) If e.KeyCode = Keys.Enter Then Commit()
       AddHandler c.Leave, Sub(s, e) Commit()
+      AddHandler c.Enter, Sub(s, e) Panel?.ScrollControlIntoView(c)
       AddHandler c.LostFocus,
         Sub(s, e)
           Commit()

@@ -37,22 +37,20 @@ Namespace Csla
       Return child
     End Function
 
+    ' Tracked before the change is raised, so listeners already see the list dirty.
     Protected Overrides Sub RemoveItem(index As Integer)
-      Dim old = Me(index)
+      Track(Me(index))
       MyBase.RemoveItem(index)
-      Track(old)
     End Sub
 
     Protected Overrides Sub SetItem(index As Integer, item As C)
-      Dim old = Me(index)
+      If Me(index) IsNot item Then Track(Me(index))
       MyBase.SetItem(index, item)
-      If old IsNot item Then Track(old)
     End Sub
 
     Protected Overrides Sub ClearItems()
-      Dim olds = Me.ToList()
+      Me.ToList().ForEach(AddressOf Track)
       MyBase.ClearItems()
-      olds.ForEach(AddressOf Track)
     End Sub
 
     Private Sub Track(old As C)

@@ -73,7 +73,7 @@ Namespace Csla.Windows
 
   ''' <summary>
   ''' Ties a dialog's OK (Save) and Cancel controls to an object. The work is done when the form
-  ''' closes: DialogResult OK writes the bound values and saves (a failure shows the message and
+  ''' closes: DialogResult OK writes the edited values and saves (a failure shows the message and
   ''' keeps the form open); any other close cancels the edits.
   ''' </summary>
   Public Class CslaActionExtender
@@ -83,7 +83,8 @@ Namespace Csla.Windows
     Private ReadOnly mDisable As New List(Of Control)
     Private mObject As Core.ISavable
     Private mForm As Form
-    Private mEdited, mRefuseClose As Boolean
+    Private ReadOnly mEdited As New HashSet(Of Object) ' bound components the user changed
+    Private mRefuseClose As Boolean
 
     Public Sub New(container As IContainer)
       container?.Add(Me)
@@ -117,7 +118,7 @@ Namespace Csla.Windows
     Public Sub ResetActionBehaviors(objectToBind As Core.ISavable)
       Unhook()
       mObject = objectToBind
-      mEdited = False
+      mEdited.Clear()
       Dim bs = TryCast(DataSource, BindingSource)
       If bs IsNot Nothing Then
         bs.DataSource = objectToBind
@@ -145,14 +146,14 @@ Namespace Csla.Windows
     End Sub
 
     Private Sub ValueEdited(sender As Object, e As EventArgs)
-      mEdited = True
+      mEdited.Add(sender)
       StateChanged(sender, e)
     End Sub
 
     Private Sub StateChanged(sender As Object, e As EventArgs)
       If mObject Is Nothing Then Return
       Dim obj As Object = mObject
-      Dim usable = mEdited OrElse CBool(obj.IsSavable)
+      Dim usable = mEdited.Count > 0 OrElse CBool(obj.IsSavable)
       For Each c In mDisable
         If Not c.IsDisposed Then c.Enabled = usable
       Next
@@ -164,7 +165,12 @@ Namespace Csla.Windows
       Dim bs = TryCast(DataSource, BindingSource)
       If mForm.DialogResult = DialogResult.OK AndAlso mActions.ContainsValue(CslaFormAction.Save) Then
         Try
-          If bs IsNot Nothing Then BindingSourceHelper.WriteBindings(bs)
+          ' Only edited values, as the controls' own validation would write them.
+          If bs IsNot Nothing Then
+            For Each b As Binding In bs.CurrencyManager.Bindings
+              If mEdited.Contains(b.BindableComponent) Then b.WriteValue()
+            Next
+          End If
           mObject.Save()
           bs?.EndEdit()
         Catch ex As Exception

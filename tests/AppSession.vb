@@ -53,10 +53,27 @@ Public Class AppSession
   End Sub
 
   ''' <summary>Calls one of the main form's own (private) event handlers.</summary>
-  Public Sub Handle(handler As String, sender As Object)
+  Public Sub Handle(handler As String, sender As Object, Optional e As EventArgs = Nothing)
     GetType(RibbonFormMain).GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
-      Invoke(Form, {sender, EventArgs.Empty})
+      Invoke(Form, {sender, If(e, EventArgs.Empty)})
     Application.DoEvents()
+  End Sub
+
+  ''' <summary>
+  ''' Answers the selection dialog with these choices and the named button, from the ribbon's
+  ''' Select Organization... item.
+  ''' </summary>
+  Public Sub SelectOrganization(region As String, agency As String, reservation As String, button As String)
+    WhenShown("RibbonFormOrganizationSelection",
+      Sub(dialog)
+        With DirectCast(dialog, RibbonFormOrganizationSelection).OrganizationSelector
+          .SetSelectedRegion(region)
+          .SetSelectedAgency(agency)
+          .SetSelectedReservation(reservation)
+        End With
+        Member(Of C1.Win.C1Input.C1Button)(dialog, button).PerformClick()
+      End Sub)
+    Handle("RibbonButtonAppMenuSelectOrganization_Click", Nothing)
   End Sub
 
   ''' <summary>One of a form's private controls (designer fields).</summary>

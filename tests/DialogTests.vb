@@ -18,27 +18,13 @@ Public Class DialogTests
     App.Dispose()
   End Sub
 
-  ''' <summary>Answers the selection dialog with these choices and the named button.</summary>
-  Private Sub SelectOrganization(region As String, agency As String, reservation As String, button As String)
-    AppSession.WhenShown("RibbonFormOrganizationSelection",
-      Sub(dialog)
-        With DirectCast(dialog, RibbonFormOrganizationSelection).OrganizationSelector
-          .SetSelectedRegion(region)
-          .SetSelectedAgency(agency)
-          .SetSelectedReservation(reservation)
-        End With
-        AppSession.Member(Of C1Button)(dialog, button).PerformClick()
-      End Sub)
-    App.Handle("RibbonButtonAppMenuSelectOrganization_Click", Nothing)
-  End Sub
-
   Private Function TabsEnabled() As Boolean
     Return App.Form.ApplicationTabs.Cast(Of RibbonTab).All(Function(t) t.Enabled)
   End Function
 
   <Fact>
   Public Sub SelectingAReservationLoadsItsLatestReport()
-    SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "C1ButtonOk")
+    App.SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "C1ButtonOk")
     Assert.Equal("Cedar River", App.Form.MainStatusSelectedOrganization)
     Assert.Equal("2024", App.Form.MainStatusSelectedPeriod)
     Assert.True(TabsEnabled())
@@ -71,7 +57,7 @@ Public Class DialogTests
 
   <Fact>
   Public Sub CancelChangesNothing()
-    SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "C1ButtonCancel")
+    App.SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "C1ButtonCancel")
     Assert.Equal("Select reporting organization", App.Form.MainStatusSelectedOrganization)
     Assert.False(TabsEnabled())
   End Sub
@@ -83,7 +69,7 @@ Public Class DialogTests
                                              title = box.Text
                                              AppSession.Click(box, "OK")
                                            End Sub)
-    SelectOrganization("Northwest", "Cedar Agency", "Bear Creek", "C1ButtonOk")
+    App.SelectOrganization("Northwest", "Cedar Agency", "Bear Creek", "C1ButtonOk")
     Assert.Equal("Load Report Error", title)
     Assert.False(TabsEnabled())
   End Sub

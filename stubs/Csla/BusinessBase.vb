@@ -119,31 +119,17 @@ Namespace Csla
     End Property
 
     <Browsable(False)>
-    Public ReadOnly Property IsDeleted As Boolean
-      Get
-        Return mIsDeleted
-      End Get
-    End Property
-
-    <Browsable(False)>
     Public ReadOnly Property IsChild As Boolean
       Get
         Return mIsChild
       End Get
     End Property
 
-    ''' <summary>There are no rules, so always True.</summary>
-    <Browsable(False)>
-    Public ReadOnly Property IsValid As Boolean
-      Get
-        Return True
-      End Get
-    End Property
-
     <Browsable(False)>
     Public ReadOnly Property IsSavable As Boolean
       Get
-        Return IsDirty AndAlso IsValid AndAlso Not IsChild
+        ' There are no rules, so a dirty root is always valid.
+        Return IsDirty AndAlso Not IsChild
       End Get
     End Property
 
@@ -168,11 +154,6 @@ Namespace Csla
 
     Protected Sub MarkAsChild()
       mIsChild = True
-    End Sub
-
-    Public Overridable Sub Delete()
-      mIsDeleted = True
-      MarkDirty()
     End Sub
 
     Friend Sub MarkRemoved()
@@ -204,9 +185,7 @@ Namespace Csla
     Public Function Save() As T
       If mIsChild Then Throw New InvalidOperationException("A child object cannot be saved directly.")
       If IsDirty Then
-        If mIsDeleted Then
-          If Not mIsNew Then DataPortal_DeleteSelf()
-        ElseIf mIsNew Then
+        If mIsNew Then
           DataPortal_Insert()
         Else
           DataPortal_Update()

@@ -47,14 +47,6 @@ Namespace Global.Csla.Data
       Return Convert.ToSingle(Value(name), CultureInfo.InvariantCulture)
     End Function
 
-    Public Function GetDouble(name As String) As Double
-      Return Convert.ToDouble(Value(name), CultureInfo.InvariantCulture)
-    End Function
-
-    Public Function GetDecimal(name As String) As Decimal
-      Return Convert.ToDecimal(Value(name), CultureInfo.InvariantCulture)
-    End Function
-
     Public Function GetBoolean(name As String) As Boolean
       Return Convert.ToBoolean(Value(name), CultureInfo.InvariantCulture)
     End Function

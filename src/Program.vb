@@ -18,6 +18,7 @@ Public Module Program
   ''' Builds the context with its factories and main form, and leaves the loading state behind.
   ''' </summary>
   Public Function Start() As FPAnalysisApplicationContext
+    log4net.Config.XmlConfigurator.Configure()
     Dim splash As New SplashScreen()
     With My.Application.Info
       splash.ApplicationTitle = .Title

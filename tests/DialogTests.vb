@@ -63,7 +63,9 @@ Public Class DialogTests
   End Sub
 
   <Fact>
-  Public Sub AReservationWithNoReportShowsTheLoadErrorAndKeepsTheTabsDisabled()
+  Public Sub AReservationWithNoReportShowsTheLoadErrorLogsItAndKeepsTheTabsDisabled()
+    Dim log = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FPAnalysis.log")
+    Dim logged = New FileInfo(log).Length
     Dim title As String = Nothing
     AppSession.WhenShown("MessageBoxForm", Sub(box)
                                              title = box.Text
@@ -71,6 +73,11 @@ Public Class DialogTests
                                            End Sub)
     App.SelectOrganization("Northwest", "Cedar Agency", "Bear Creek", "C1ButtonOk")
     Assert.Equal("Load Report Error", title)
+    Using reader As New StreamReader(New FileStream(log, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+      reader.BaseStream.Seek(logged, SeekOrigin.Begin)
+      Assert.Contains("ERROR Quarara.FPAnalysis.ApplicationState.FPAnalysisStateApplication - An error loading requested report data for Bear Creek 2024 has occurred." &
+                      Environment.NewLine & "System.InvalidOperationException: No FPA report exists for reservation 'R102'", reader.ReadToEnd())
+    End Using
     Assert.False(TabsEnabled())
   End Sub
 

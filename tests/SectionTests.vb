@@ -95,15 +95,33 @@ Public Class SectionTests
     Assert.Equal(2.0, App.Scalar("SELECT Support FROM RetirementSheetDetails WHERE Id = 603"))
   End Sub
 
+  ''' <summary>Starts the grid's new (*) row and types the text in its Item cell, as a user does.</summary>
+  Private Function TypeInNewRow(grid As String, text As String) As DataGridView
+    Dim view = App.Control(Of C1FlexGrid)(grid).Controls.OfType(Of DataGridView).Single()
+    view.CurrentCell = view.Rows(view.Rows.Count - 1).Cells("Item")
+    view.BeginEdit(True)
+    view.EditingControl.Text = text
+    Return view
+  End Function
+
   <Fact>
-  Public Sub AJustificationRowAddedInTheGridSavesWithItsSection()
-    Dim justifications = App.State.GetSection(Of NeedsSheetSection).SectionJustifications
-    App.Handle("C1FlexGridNeedsJustifications_BeforeAddRow", App.Control(Of C1FlexGrid)("C1FlexGridNeedsJustifications"), New RowColEventArgs(1, 1))
-    Dim added = justifications.Single()
-    added.Item = "Crew"
-    added.Comment = "Two more"
+  Public Sub AJustificationRowAddedInEachGridSavesWithItsSectionAndACancelledOneIsDropped()
+    Dim sections = {"Statistics", "Allocations", "Staffing", "Needs", "Training", "Retirement"}
+    For Each section In sections
+      TypeInNewRow("C1FlexGrid" & section & "Justifications", section).EndEdit()
+      Application.DoEvents()
+    Next
+    Dim cancelled = TypeInNewRow("C1FlexGridNeedsJustifications", "x")
+    ' Escape, as the key reaches the grid from its cell editor.
+    cancelled.EditingControl.PreProcessMessage(Message.Create(cancelled.EditingControl.Handle, &H100, New IntPtr(Keys.Escape), IntPtr.Zero))
+    Application.DoEvents()
+    Assert.Equal({"Needs"}, App.State.GetSection(Of NeedsSheetSection).SectionJustifications.Select(Function(j) j.Item))
+    Assert.Equal("*", cancelled.Rows(cancelled.Rows.Count - 1).HeaderCell.Value)
     Save()
-    Assert.Equal("Two more", App.Scalar("SELECT Comment FROM Justifications WHERE ReportID = 2 AND ReportSectionID = 4 AND Item = 'Crew'"))
+    For i = 0 To sections.Length - 1
+      Assert.Equal(CLng(i + 1), App.Scalar("SELECT ReportSectionID FROM Justifications WHERE ReportID = 2 AND Item = '" & sections(i) & "'"))
+    Next
+    Assert.Equal(7L, App.Scalar("SELECT COUNT(*) FROM Justifications WHERE ReportID = 2"))
   End Sub
 
   <Fact>

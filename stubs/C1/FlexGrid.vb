@@ -192,6 +192,7 @@ Namespace C1.Win.C1FlexGrid
     Private _groups As New List(Of GroupDescription)
     Private _keys As New Dictionary(Of Object, String)
     Private ReadOnly _items As New List(Of Object)
+    Private _newItem As Object
     Private _init, _loading, _adding, _pending As Boolean
 
     Public Event BeforeAddRow(sender As Object, e As RowColEventArgs)
@@ -226,6 +227,7 @@ Namespace C1.Win.C1FlexGrid
       End With
       AddHandler _view.CellBeginEdit, AddressOf OnCellBeginEdit
       AddHandler _view.CellValueChanged, AddressOf OnCellValueChanged
+      AddHandler _view.CellEndEdit, AddressOf OnCellEndEdit
       AddHandler _view.KeyDown, AddressOf OnViewKeyDown
       AddHandler _view.RowPostPaint, AddressOf OnRowPostPaint
       Controls.Add(_view)
@@ -465,6 +467,7 @@ Namespace C1.Win.C1FlexGrid
       End Try
       If _list.Count = before Then e.Cancel = True : Return
       Dim item = _list(_list.Count - 1)
+      _newItem = item
       row.Tag = item
       row.HeaderCell.Value = Nothing
       _keys(item) = LayoutKey(item)
@@ -490,11 +493,22 @@ Namespace C1.Win.C1FlexGrid
           pd.SetValue(item, Nothing)
         End If
         TryCast(_list, ICancelAddNew)?.EndNew(_list.IndexOf(item))
+        If item Is _newItem Then _newItem = Nothing
       Catch ex As Exception
         ' rejected: the row shows the item's value again
       End Try
       _keys(item) = LayoutKey(item)
       BeginInvoke(New MethodInvoker(Sub() If row.DataGridView IsNot Nothing Then Fill(row)))
+    End Sub
+
+    ''' <summary>A row just added whose edit ended with no value committed (Escape) is cancelled,
+    ''' and the new row shows again.</summary>
+    Private Sub OnCellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
+      Dim item = _newItem
+      _newItem = Nothing
+      ' Mono's BindingSource cancels only its own AddNew; .NET's hands the call on to its list.
+      Dim list = If(TryCast(_list, BindingSource)?.List, _list)
+      If item IsNot Nothing Then BeginInvoke(New MethodInvoker(Sub() TryCast(list, ICancelAddNew)?.CancelNew(list.IndexOf(item))))
     End Sub
 
     Private Sub OnViewKeyDown(sender As Object, e As KeyEventArgs)
@@ -537,6 +551,12 @@ Namespace C1.Win.C1FlexGrid
       End Sub
 
       Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
+        ' Mono's Escape cancels the edit without raising CellEndEdit; .NET raises it.
+        If e.KeyCode = Keys.Escape AndAlso IsCurrentCellInEditMode Then
+          CancelEdit()
+          OnCellEndEdit(New DataGridViewCellEventArgs(CurrentCell.ColumnIndex, CurrentCell.RowIndex))
+          Return True
+        End If
         If e.KeyCode = Keys.Enter AndAlso _owner.KeyActionEnter = KeyActionEnum.MoveAcross Then
           Return MyBase.ProcessDataGridViewKey(New KeyEventArgs(Keys.Tab))
         End If

@@ -31,10 +31,6 @@ Namespace Csla
       Return mFields.Read(pi)
     End Function
 
-    Protected Function ReadProperty(Of P)(pi As PropertyInfo(Of P)) As P
-      Return mFields.Read(pi)
-    End Function
-
     Protected Sub SetProperty(Of P)(pi As PropertyInfo(Of P), value As P)
       If Object.Equals(mFields.Read(pi), value) Then Return
       Store(pi.Name, value)
@@ -59,7 +55,7 @@ Namespace Csla
       End Get
     End Property
 
-    ' A child object's changes are re-raised as the parent's property, and its dirtiness is the parent's.
+    ' A child list's changes are re-raised as the parent's property, and its dirtiness is the parent's.
     Private Sub Store(name As String, value As Object)
       Dim old As Object = Nothing
       mFields.Values.TryGetValue(name, old)
@@ -70,14 +66,9 @@ Namespace Csla
     End Sub
 
     Private Sub Hook(v As Object, attach As Boolean)
-      If Not TypeOf v Is IChildState Then Return
       Dim list = TryCast(v, IBindingList)
-      If list IsNot Nothing Then
-        If attach Then AddHandler list.ListChanged, AddressOf ChildListChanged Else RemoveHandler list.ListChanged, AddressOf ChildListChanged
-      Else
-        Dim child = DirectCast(v, INotifyPropertyChanged)
-        If attach Then AddHandler child.PropertyChanged, AddressOf ChildPropertyChanged Else RemoveHandler child.PropertyChanged, AddressOf ChildPropertyChanged
-      End If
+      If list Is Nothing OrElse Not TypeOf v Is IChildState Then Return
+      If attach Then AddHandler list.ListChanged, AddressOf ChildListChanged Else RemoveHandler list.ListChanged, AddressOf ChildListChanged
     End Sub
 
     Private Sub ChildListChanged(sender As Object, e As ListChangedEventArgs)
@@ -85,10 +76,6 @@ Namespace Csla
         Case ListChangedType.ItemAdded, ListChangedType.ItemChanged, ListChangedType.ItemDeleted, ListChangedType.ItemMoved
           ChildChanged(sender)
       End Select
-    End Sub
-
-    Private Sub ChildPropertyChanged(sender As Object, e As PropertyChangedEventArgs)
-      ChildChanged(sender)
     End Sub
 
     Private Sub ChildChanged(child As Object)
@@ -119,17 +106,10 @@ Namespace Csla
     End Property
 
     <Browsable(False)>
-    Public ReadOnly Property IsChild As Boolean
-      Get
-        Return mIsChild
-      End Get
-    End Property
-
-    <Browsable(False)>
     Public ReadOnly Property IsSavable As Boolean
       Get
         ' There are no rules, so a dirty root is always valid.
-        Return IsDirty AndAlso Not IsChild
+        Return IsDirty AndAlso Not mIsChild
       End Get
     End Property
 

@@ -55,18 +55,11 @@ Namespace Global.Csla.Data
       Return Convert.ToDateTime(Value(name), CultureInfo.InvariantCulture)
     End Function
 
-    ''' <summary>Accepts a Guid, its text or its 16 bytes.</summary>
+    ''' <summary>Reads the Guid's text.</summary>
     Public Function GetGuid(name As String) As Guid
-      Dim v = Value(name)
-      If TypeOf v Is Guid Then Return DirectCast(v, Guid)
-      If TypeOf v Is Byte() Then Return New Guid(DirectCast(v, Byte()))
-      Dim s = Convert.ToString(v, CultureInfo.InvariantCulture)
+      Dim s = Convert.ToString(Value(name), CultureInfo.InvariantCulture)
       Return If(s = "", Guid.Empty, New Guid(s))
     End Function
-
-    Public Sub Close()
-      Reader.Close()
-    End Sub
 
     ''' <summary>Closes the wrapped reader.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose

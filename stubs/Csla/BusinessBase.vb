@@ -13,18 +13,18 @@ Namespace Csla
     Private mSnapshot As Dictionary(Of String, Object)
 
     Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
-    Public Event Saved As EventHandler(Of Core.SavedEventArgs) Implements Core.ISavable.Saved
+    Public Event Saved As EventHandler(Of Core.SavedEventArgs)
 
     Protected Sub New()
     End Sub
 
 #Region " Properties "
     Protected Shared Function RegisterProperty(Of P)(expr As Expression(Of Func(Of T, Object))) As PropertyInfo(Of P)
-      Return PropertyRegistry.Register(Of P)(GetType(T), expr, Nothing, RelationshipTypes.None)
+      Return PropertyRegistry.Register(Of P)(GetType(T), expr, RelationshipTypes.None)
     End Function
 
     Protected Shared Function RegisterProperty(Of P)(expr As Expression(Of Func(Of T, Object)), friendlyName As String, relationship As RelationshipTypes) As PropertyInfo(Of P)
-      Return PropertyRegistry.Register(Of P)(GetType(T), expr, friendlyName, relationship)
+      Return PropertyRegistry.Register(Of P)(GetType(T), expr, relationship)
     End Function
 
     Protected Function GetProperty(Of P)(pi As PropertyInfo(Of P)) As P
@@ -173,7 +173,7 @@ Namespace Csla
         MarkOld()
         mSnapshot = Nothing
       End If
-      RaiseEvent Saved(Me, New Core.SavedEventArgs(Me))
+      RaiseEvent Saved(Me, New Core.SavedEventArgs())
       Return DirectCast(Me, T)
     End Function
 

@@ -1,23 +1,17 @@
 ' Stand-in for the CSLA .NET framework's Csla.Core namespace, written for this project from the program's calls.
 Namespace Csla.Core
 
-  ''' <summary>An object that saves itself and tells when it has.</summary>
+  ''' <summary>An object that saves itself.</summary>
   Public Interface ISavable
     Function Save() As Object
-    Event Saved As EventHandler(Of SavedEventArgs)
   End Interface
 
   Public Class SavedEventArgs
     Inherits EventArgs
-    Public Sub New(newObject As Object)
-      Me.NewObject = newObject
-    End Sub
-    Public ReadOnly Property NewObject As Object
   End Class
 
   Public Interface IPropertyInfo
     ReadOnly Property Name As String
-    ReadOnly Property FriendlyName As String
     ReadOnly Property RelationshipType As RelationshipTypes
     ReadOnly Property Type As Type
   End Interface

@@ -17,12 +17,6 @@ Namespace Csla
       AllowRemove = True
     End Sub
 
-    Protected ReadOnly Property DeletedList As List(Of C)
-      Get
-        Return mDeleted
-      End Get
-    End Property
-
     <Browsable(False)>
     Public ReadOnly Property IsDirty As Boolean Implements IChildState.IsDirty
       Get
@@ -41,16 +35,6 @@ Namespace Csla
     Protected Overrides Sub RemoveItem(index As Integer)
       Track(Me(index))
       MyBase.RemoveItem(index)
-    End Sub
-
-    Protected Overrides Sub SetItem(index As Integer, item As C)
-      If Me(index) IsNot item Then Track(Me(index))
-      MyBase.SetItem(index, item)
-    End Sub
-
-    Protected Overrides Sub ClearItems()
-      Me.ToList().ForEach(AddressOf Track)
-      MyBase.ClearItems()
     End Sub
 
     Private Sub Track(old As C)
@@ -99,21 +83,6 @@ Namespace Csla
       CheckWritable()
       MyBase.InsertItem(index, item)
     End Sub
-
-    Protected Overrides Sub RemoveItem(index As Integer)
-      CheckWritable()
-      MyBase.RemoveItem(index)
-    End Sub
-
-    Protected Overrides Sub SetItem(index As Integer, item As C)
-      CheckWritable()
-      MyBase.SetItem(index, item)
-    End Sub
-
-    Protected Overrides Sub ClearItems()
-      CheckWritable()
-      MyBase.ClearItems()
-    End Sub
   End Class
 
   ''' <summary>An object whose registered fields are only loaded, never edited.</summary>
@@ -124,14 +93,10 @@ Namespace Csla
     End Sub
 
     Protected Shared Function RegisterProperty(Of P)(expr As Expression(Of Func(Of T, Object))) As PropertyInfo(Of P)
-      Return PropertyRegistry.Register(Of P)(GetType(T), expr, Nothing, RelationshipTypes.None)
+      Return PropertyRegistry.Register(Of P)(GetType(T), expr, RelationshipTypes.None)
     End Function
 
     Protected Function GetProperty(Of P)(pi As PropertyInfo(Of P)) As P
-      Return mFields.Read(pi)
-    End Function
-
-    Protected Function ReadProperty(Of P)(pi As PropertyInfo(Of P)) As P
       Return mFields.Read(pi)
     End Function
 
@@ -149,7 +114,7 @@ Namespace Csla
     End Sub
 
     Protected Shared Function RegisterProperty(Of P)(expr As Expression(Of Func(Of T, Object))) As PropertyInfo(Of P)
-      Return PropertyRegistry.Register(Of P)(GetType(T), expr, Nothing, RelationshipTypes.None)
+      Return PropertyRegistry.Register(Of P)(GetType(T), expr, RelationshipTypes.None)
     End Function
 
     Protected Function ReadProperty(Of P)(pi As PropertyInfo(Of P)) As P

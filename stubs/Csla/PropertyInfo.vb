@@ -12,14 +12,12 @@ Namespace Csla
   Public Class PropertyInfo(Of T)
     Implements Core.IPropertyInfo
 
-    Friend Sub New(name As String, friendlyName As String, relationship As RelationshipTypes)
+    Friend Sub New(name As String, relationship As RelationshipTypes)
       Me.Name = name
-      Me.FriendlyName = friendlyName
       RelationshipType = relationship
     End Sub
 
     Public ReadOnly Property Name As String Implements Core.IPropertyInfo.Name
-    Public ReadOnly Property FriendlyName As String Implements Core.IPropertyInfo.FriendlyName
     Public ReadOnly Property RelationshipType As RelationshipTypes Implements Core.IPropertyInfo.RelationshipType
     Public ReadOnly Property Type As Type Implements Core.IPropertyInfo.Type
       Get
@@ -32,14 +30,14 @@ Namespace Csla
   Friend NotInheritable Class PropertyRegistry
     Private Shared ReadOnly Map As New Dictionary(Of Type, List(Of Core.IPropertyInfo))
 
-    Friend Shared Function Register(Of P)(owner As Type, expr As LambdaExpression, friendlyName As String, relationship As RelationshipTypes) As PropertyInfo(Of P)
+    Friend Shared Function Register(Of P)(owner As Type, expr As LambdaExpression, relationship As RelationshipTypes) As PropertyInfo(Of P)
       Dim body = expr.Body
       ' A value-typed property comes wrapped in a boxing Convert.
       While TypeOf body Is UnaryExpression
         body = DirectCast(body, UnaryExpression).Operand
       End While
       Dim name = DirectCast(body, MemberExpression).Member.Name
-      Dim pi As New PropertyInfo(Of P)(name, If(friendlyName, name), relationship)
+      Dim pi As New PropertyInfo(Of P)(name, relationship)
       SyncLock Map
         If Not Map.ContainsKey(owner) Then Map(owner) = New List(Of Core.IPropertyInfo)
         Map(owner).Add(pi)

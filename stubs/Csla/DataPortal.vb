@@ -22,34 +22,33 @@ Namespace Csla
 
     Public Shared Function Fetch(Of T)(criteria As Object) As T
       Dim obj = NewObject(Of T)()
-      CallMethod(obj, "DataPortal_Fetch", True, New Object() {criteria})
+      CallMethod(obj, "DataPortal_Fetch", New Object() {criteria})
       TryCast(obj, IChildState)?.SetOld()
       Return obj
     End Function
 
     Public Shared Sub Delete(Of T)(criteria As Object)
-      CallMethod(NewObject(Of T)(), "DataPortal_Delete", True, New Object() {criteria})
+      CallMethod(NewObject(Of T)(), "DataPortal_Delete", New Object() {criteria})
     End Sub
 
-    Public Shared Function CreateChild(Of T)(ParamArray args() As Object) As T
+    Public Shared Function CreateChild(Of T)() As T
       Dim obj = NewObject(Of T)()
       Dim target = TryCast(obj, IPortalTarget)
       target?.SetChild()
       target?.SetNew()
-      CallMethod(obj, "Child_Create", False, If(args, New Object() {Nothing}))
       Return obj
     End Function
 
     Public Shared Function FetchChild(Of T)(ParamArray args() As Object) As T
       Dim obj = NewObject(Of T)()
       TryCast(obj, IPortalTarget)?.SetChild()
-      CallMethod(obj, "Child_Fetch", True, If(args, New Object() {Nothing}))
+      CallMethod(obj, "Child_Fetch", args)
       TryCast(obj, IChildState)?.SetOld()
       Return obj
     End Function
 
     Friend Shared Sub CallChild(obj As Object, name As String)
-      CallMethod(obj, name, True, New Object() {})
+      CallMethod(obj, name, New Object() {})
     End Sub
 
     Private Shared Function NewObject(Of T)() As T
@@ -62,7 +61,7 @@ Namespace Csla
 
     ' Runs the instance method of that name whose parameters fit the arguments' runtime types,
     ' preferring an exact match.
-    Private Shared Sub CallMethod(obj As Object, name As String, required As Boolean, args() As Object)
+    Private Shared Sub CallMethod(obj As Object, name As String, args() As Object)
       Dim found As MethodInfo = Nothing
       Dim exact = False
       Dim t = obj.GetType()
@@ -73,9 +72,7 @@ Namespace Csla
           Dim fits = True, same = True
           For i = 0 To ps.Length - 1
             Dim pt = ps(i).ParameterType
-            If args(i) Is Nothing Then
-              fits = fits AndAlso (Not pt.IsValueType OrElse Nullable.GetUnderlyingType(pt) IsNot Nothing)
-            ElseIf args(i).GetType() IsNot pt Then
+            If args(i).GetType() IsNot pt Then
               same = False
               fits = fits AndAlso pt.IsInstanceOfType(args(i))
             End If
@@ -88,10 +85,7 @@ Namespace Csla
         Next
         t = t.BaseType
       End While
-      If found Is Nothing Then
-        If required Then Throw New MissingMethodException(obj.GetType().FullName, name)
-        Return
-      End If
+      If found Is Nothing Then Throw New MissingMethodException(obj.GetType().FullName, name)
       Try
         found.Invoke(obj, args)
       Catch ex As TargetInvocationException

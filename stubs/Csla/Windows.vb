@@ -2,16 +2,12 @@
 Namespace Csla.Windows
 
   Public Enum CslaFormAction
-    None
     Save
     Cancel
-    Close
   End Enum
 
   Public Enum PostSaveActionType
-    None
     AndClose
-    AndNew
   End Enum
 
   Public NotInheritable Class BindingSourceHelper

@@ -41,8 +41,6 @@ Namespace Global.Csla.Data
           End Try
           entry = New Holder With {.Connection = cn}
           Connections.Add(connectionString, entry)
-        ElseIf entry.Connection.State <> ConnectionState.Open Then
-          entry.Connection.Open()
         End If
         entry.Holds += 1
         Return New ConnectionManager(Of C)(connectionString, entry)

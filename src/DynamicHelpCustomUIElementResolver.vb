@@ -6,10 +6,6 @@ Imports C1.Win.C1DynamicHelp
 Public Class DynamicHelpCustomUIElementResolver
   Inherits UIElementResolver
 
-  Public Overrides Function FindUIElement(parent As Object, name As String) As Object
-    Return RibbonUIElementResolverHelper.FindUIElement(parent, name)
-  End Function
-
   Public Overrides Function GetChildAtPoint(parent As Object, pt As Point) As Object
     Return RibbonUIElementResolverHelper.GetChildAtPoint(parent, pt)
   End Function

@@ -81,7 +81,7 @@ Public Class DialogTests
     AppSession.WhenShown("RibbonFormSpecifyContact",
       Sub(dialog)
         shown = AppSession.Member(Of InputTextBox)(dialog, "txtContactName").BoundValue & " " &
-                AppSession.Member(Of C1.Win.C1DynamicHelp.C1DynamicHelp)(dialog, "C1DynamicHelpTaskGuide").CurrentTopic
+                AppSession.Member(Of C1.Win.C1DynamicHelp.C1DynamicHelp)(dialog, "C1DynamicHelpTaskGuide").Text
         AppSession.Member(Of InputTextBox)(dialog, "txtPhone").BoundValue = "555-0199"
         AppSession.Member(Of C1Button)(dialog, button).PerformClick()
       End Sub)

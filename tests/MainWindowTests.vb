@@ -23,7 +23,7 @@ Public Class MainWindowTests
     Assert.Equal({"Statistics", "Allocations", "Staffing", "Needs", "Training", "Retirements"},
                  App.Form.ApplicationTabs.Cast(Of RibbonTab).Select(Function(t) t.Text))
     Assert.All(App.Form.ApplicationTabs.Cast(Of RibbonTab), Sub(t) Assert.False(t.Enabled))
-    Assert.Equal("Documents/Introduction.htm", App.Form.ApplicationTaskGuide.CurrentTopic)
+    Assert.Equal("Documents/Introduction.htm", App.Form.ApplicationTaskGuide.Text)
   End Sub
 
   <Fact>

@@ -150,7 +150,7 @@ Public Class SectionTests
     Dim pane = App.Form.ApplicationTaskGuide
     pane.GetType().GetMethod("OnElementClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
       Invoke(pane, {App.Control(Of Control)("PanelStaffingContents")})
-    Assert.Equal("Documents/reportingstaffing.htm", pane.CurrentTopic)
+    Assert.Equal("Documents/reportingstaffing.htm", pane.Text)
   End Sub
 
 End Class

@@ -33,14 +33,9 @@ Namespace C1.Win.C1DynamicHelp
     Public Property Parent As Object
   End Class
 
-  ' Names, finds and hit-tests UI elements for the help pane. This base handles Controls; the
+  ' Names and hit-tests UI elements for the help pane. This base handles Controls; the
   ' program overrides it for elements that aren't Controls (ribbon tabs, groups, items).
   Public Class UIElementResolver
-    ' The element called name under parent, or Nothing.
-    Public Overridable Function FindUIElement(parent As Object, name As String) As Object
-      Return TryCast(parent, Control)?.Controls(name)
-    End Function
-
     ' The element of parent under the screen point pt, or Nothing.
     Public Overridable Function GetChildAtPoint(parent As Object, pt As Point) As Object
       Dim c = TryCast(parent, Control)
@@ -77,7 +72,6 @@ Namespace C1.Win.C1DynamicHelp
     Implements IMessageFilter
     Private Const WM_LBUTTONDOWN As Integer = &H201
     Private ReadOnly _map As New Dictionary(Of Object, MapItem)
-    Private _topic As String = ""
 
     Public Property HelpSource As String
     Public Property Resolver As UIElementResolver = New UIElementResolver()
@@ -90,13 +84,6 @@ Namespace C1.Win.C1DynamicHelp
       BackColor = Color.White
       Application.AddMessageFilter(Me)
     End Sub
-
-    ' The Url of the topic on show ("" before any).
-    Public ReadOnly Property CurrentTopic As String
-      Get
-        Return _topic
-      End Get
-    End Property
 
     ' Maps target to a topic; Nothing removes its mapping.
     Public Sub SetHelpTopic(target As Object, mapItem As MapItem)
@@ -130,8 +117,9 @@ Namespace C1.Win.C1DynamicHelp
       End If
     End Sub
 
+    ' The pane's text is the Url of the topic on show ("" before any).
     Private Sub ShowTopic(url As String)
-      _topic = If(url, "")
+      Text = If(url, "")
       Invalidate()
     End Sub
 
@@ -164,7 +152,7 @@ Namespace C1.Win.C1DynamicHelp
 
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
       MyBase.OnPaint(e)
-      TextRenderer.DrawText(e.Graphics, _topic, Font, Rectangle.Inflate(ClientRectangle, -6, -6), ForeColor,
+      TextRenderer.DrawText(e.Graphics, Text, Font, Rectangle.Inflate(ClientRectangle, -6, -6), ForeColor,
                             TextFormatFlags.WordBreak Or TextFormatFlags.Left Or TextFormatFlags.Top)
     End Sub
 

@@ -98,7 +98,7 @@ Public Class SectionTests
   <Fact>
   Public Sub AJustificationRowAddedInTheGridSavesWithItsSection()
     Dim justifications = App.State.GetSection(Of NeedsSheetSection).SectionJustifications
-    App.Handle("C1FlexGridNeedsJustifications_BeforeAddRow", App.Control(Of C1FlexGrid)("C1FlexGridNeedsJustifications"), New RowColEventArgs(1, 1))
+    App.Handle("C1FlexGridNeedsJustifications_BeforeAddRow", App.Control(Of C1FlexGrid)("C1FlexGridNeedsJustifications"), New RowColEventArgs())
     Dim added = justifications.Single()
     added.Item = "Crew"
     added.Comment = "Two more"

@@ -13,22 +13,18 @@ Namespace C1.Win.C1FlexGrid
 
   Public Enum AllowDraggingEnum
     None
-    Columns
   End Enum
 
   Public Enum AllowMergingEnum
-    None
     Nodes
   End Enum
 
   Public Enum KeyActionEnum
-    None
     MoveDown
     MoveAcross
   End Enum
 
   Public Enum TreeStyleFlags
-    None
     Lines
   End Enum
 
@@ -38,13 +34,6 @@ Namespace C1.Win.C1FlexGrid
 
   Public Class RowColEventArgs
     Inherits EventArgs
-    Public ReadOnly Property Row As Integer
-    Public ReadOnly Property Col As Integer
-
-    Public Sub New(row As Integer, col As Integer)
-      Me.Row = row
-      Me.Col = col
-    End Sub
   End Class
 
   ''' <summary>Keeps only rows whose value in the column (as text) is one of ShowValues.</summary>
@@ -458,7 +447,7 @@ Namespace C1.Win.C1FlexGrid
       Dim before = _list.Count
       _adding = True
       Try
-        RaiseEvent BeforeAddRow(Me, New RowColEventArgs(e.RowIndex + 1, e.ColumnIndex + 1))
+        RaiseEvent BeforeAddRow(Me, New RowColEventArgs())
         If _list.Count = before AndAlso TypeOf _list Is IBindingList Then DirectCast(_list, IBindingList).AddNew()
       Finally
         _adding = False

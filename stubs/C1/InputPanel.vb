@@ -97,14 +97,6 @@ Namespace C1.Win.C1InputPanel
       _panel.Controls.Add(item.Ctl)
       _panel.Arrange()
     End Sub
-
-    Protected Overrides Sub RemoveItem(index As Integer)
-      Dim item = Me(index)
-      MyBase.RemoveItem(index)
-      _panel.Controls.Remove(item.Ctl)
-      item.Panel = Nothing
-      _panel.Arrange()
-    End Sub
   End Class
 
   ''' <summary>Base of the items: owns a WinForms control, relays its KeyUp/LostFocus, and is an

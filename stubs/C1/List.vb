@@ -3,7 +3,6 @@
 Namespace C1.Win.C1List
 
   Public Enum DataModeEnum
-    Normal
     AddItem
   End Enum
 

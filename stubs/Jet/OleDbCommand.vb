@@ -50,16 +50,14 @@ Namespace Global.System.Data.OleDb
       Return Command
     End Function
 
-    ''' <summary>Guid as lowercase text, Boolean as 1/0, DateTime as text, enums as numbers.</summary>
+    ''' <summary>Guid as lowercase text, Boolean as 1/0, DateTime as text.</summary>
     Private Shared Function ToSqlite(value As Object) As Object
       If value Is Nothing Then Return DBNull.Value
       If TypeOf value Is Guid Then Return DirectCast(value, Guid).ToString("D")
       If TypeOf value Is Boolean Then Return If(CBool(value), 1, 0)
       If TypeOf value Is DateTime Then Return DirectCast(value, DateTime).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture)
-      If TypeOf value Is [Enum] Then Return Convert.ToInt64(value)
       ' A Single keeps the digits it shows (1.1 stays 1.1, not 1.10000002384).
       If TypeOf value Is Single Then Return Double.Parse(DirectCast(value, Single).ToString("R", CultureInfo.InvariantCulture), CultureInfo.InvariantCulture)
-      If TypeOf value Is Decimal Then Return CDbl(value)
       Return value
     End Function
 
@@ -74,8 +72,9 @@ Namespace Global.System.Data.OleDb
   Public Class OleDbParameterCollection
     Inherits List(Of OleDbParameter)
 
+    ' Parameters bind by position; the name isn't kept.
     Public Function AddWithValue(parameterName As String, value As Object) As OleDbParameter
-      Dim parameter As New OleDbParameter With {.ParameterName = parameterName, .Value = value}
+      Dim parameter As New OleDbParameter With {.Value = value}
       Add(parameter)
       Return parameter
     End Function
@@ -83,7 +82,6 @@ Namespace Global.System.Data.OleDb
   End Class
 
   Public Class OleDbParameter
-    Public Property ParameterName As String
     Public Property Value As Object
   End Class
 

@@ -22,7 +22,6 @@ Public Module Program
     With My.Application.Info
       splash.ApplicationTitle = .Title
       splash.ApplicationSubtitle = .ProductName
-      splash.ApplicationDescription = .Description
       splash.ApplicationVersion = .Version
       splash.ApplicationCopyRight = .Copyright
     End With

@@ -17,7 +17,6 @@ Namespace Domain
     Dim ListSectionType As ReportSectionType
 
     Private Sub New()
-      AllowNew = True
     End Sub
 
     ''' <summary>

@@ -7,7 +7,7 @@ Namespace Global.Quarara.Core.Data
   ''' The program's DAL factory: connection strings from the DAL information's presets plus the
   ''' chosen data-source path, and the Access data providers for the data interfaces.
   ''' </summary>
-  <Serializable>
+  <Serializable()>
   Public Class DalFactory
     Implements IDalFactory
 
@@ -17,7 +17,9 @@ Namespace Global.Quarara.Core.Data
       Me.Information = information
     End Sub
 
-    ''' <summary>The database file; String.Empty when none is open.</summary>
+    ''' <summary>
+    ''' The database file; String.Empty when none is open.
+    ''' </summary>
     Public Property DataSourcePath As String = String.Empty
 
     Public Function CreateConnectionStringBuilder() As System.Data.Common.DbConnectionStringBuilder Implements IDalFactory.CreateConnectionStringBuilder

@@ -1,6 +1,8 @@
 Namespace Global.Quarara.Core.Data
 
-  ''' <summary>Base of the data providers: keeps the connection string they work on.</summary>
+  ''' <summary>
+  ''' Base of the data providers: keeps the connection string they work on.
+  ''' </summary>
   Public MustInherit Class DataProvider
     Implements IDataProvider
 
@@ -15,7 +17,9 @@ Namespace Global.Quarara.Core.Data
       GC.SuppressFinalize(Me)
     End Sub
 
-    ''' <summary>Subclasses release their connections here and call MyBase.</summary>
+    ''' <summary>
+    ''' Subclasses release their connections here and call MyBase.
+    ''' </summary>
     Protected Overridable Sub Dispose(disposing As Boolean)
     End Sub
 

@@ -23,41 +23,39 @@ Public Class DialogTests
   End Function
 
   <Fact>
-  Public Sub SelectingAReservationLoadsItsLatestReport()
-    App.SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "C1ButtonOk")
+  Public Sub SelectingARegionAgencyReservationAndYearLoadsThatReport()
+    Dim lists As String() = Nothing
+    App.SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "2023", "C1ButtonOk",
+      Sub(dialog) lists = {String.Join(",", AppSession.Rows(dialog.RegionListBox)),
+                           String.Join(",", dialog.AgencyComboBox.Items.Cast(Of Object)),
+                           String.Join(",", dialog.ReservationComboBox.Items.Cast(Of Object)),
+                           String.Join(",", AppSession.Rows(dialog.ReportPeriodListBox))})
+    Assert.Equal({"Northwest,Southwest", "Alder Agency,Cedar Agency", "Bear Creek,Cedar River", "2024,2023"}, lists)
     Assert.Equal("Cedar River", App.Form.MainStatusSelectedOrganization)
-    Assert.Equal("2024", App.Form.MainStatusSelectedPeriod)
+    Assert.Equal("2023", App.Form.MainStatusSelectedPeriod)
     Assert.True(TabsEnabled())
     Assert.True(App.Form.ApplicationMenuSpecifyContact.Enabled)
-    Assert.Equal(1100D, App.Control(Of InputNumericBox)("numTribalTrustAcres").Value)
+    Assert.Equal(1000D, App.Control(Of InputNumericBox)("numTribalTrustAcres").Value)
   End Sub
 
   <Fact>
   Public Sub ChoosingAnotherRegionClearsTheAgencyAndReservationLists()
-    Dim agencies As String() = Nothing, reservations = -1, selected = True
-    AppSession.WhenShown("RibbonFormOrganizationSelection",
+    Dim agencies As String = Nothing, reservations = -1, selected = True
+    App.SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "", "C1ButtonCancel",
       Sub(dialog)
-        Dim selection = DirectCast(dialog, RibbonFormOrganizationSelection)
-        With selection.OrganizationSelector
-          .SetSelectedRegion("Northwest")
-          .SetSelectedAgency("Cedar Agency")
-          .SetSelectedReservation("Cedar River")
-          .SetSelectedRegion("Southwest")
-          selected = .OrganizationIsSelected
-        End With
-        agencies = selection.AgencyComboBox.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray()
-        reservations = selection.ReservationComboBox.Items.Count
-        AppSession.Member(Of C1Button)(dialog, "C1ButtonCancel").PerformClick()
+        AppSession.Pick(dialog, "C1ListRegions", "Southwest")
+        agencies = String.Join(",", dialog.AgencyComboBox.Items.Cast(Of Object))
+        reservations = dialog.ReservationComboBox.Items.Count
+        selected = dialog.OrganizationSelector.OrganizationIsSelected
       End Sub)
-    App.Handle("RibbonButtonAppMenuSelectOrganization_Click", Nothing)
-    Assert.Equal({"Mesa Agency"}, agencies)
+    Assert.Equal("Mesa Agency", agencies)
     Assert.Equal(0, reservations)
     Assert.False(selected)
   End Sub
 
   <Fact>
   Public Sub CancelChangesNothing()
-    App.SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "C1ButtonCancel")
+    App.SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "", "C1ButtonCancel")
     Assert.Equal("Select reporting organization", App.Form.MainStatusSelectedOrganization)
     Assert.False(TabsEnabled())
   End Sub
@@ -67,11 +65,11 @@ Public Class DialogTests
     Dim log = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FPAnalysis.log")
     Dim logged = New FileInfo(log).Length
     Dim title As String = Nothing
-    AppSession.WhenShown("MessageBoxForm", Sub(box)
-                                             title = box.Text
-                                             AppSession.Click(box, "OK")
-                                           End Sub)
-    App.SelectOrganization("Northwest", "Cedar Agency", "Bear Creek", "C1ButtonOk")
+    App.WhenShown("MessageBoxForm", Sub(box)
+                                      title = box.Text
+                                      AppSession.Click(box, "OK")
+                                    End Sub)
+    App.SelectOrganization("Northwest", "Cedar Agency", "Bear Creek", "", "C1ButtonOk")
     Assert.Equal("Load Report Error", title)
     Using reader As New StreamReader(New FileStream(log, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
       reader.BaseStream.Seek(logged, SeekOrigin.Begin)
@@ -81,15 +79,24 @@ Public Class DialogTests
     Assert.False(TabsEnabled())
   End Sub
 
-  ''' <summary>Opens Specify Contact on the loaded report, edits the phone and answers.</summary>
+  ''' <summary>
+  ''' Opens Specify Contact on the loaded report, edits the phone and answers; returns what the
+  ''' dialog showed and the phone its report information holds before the answer.
+  ''' </summary>
   Private Function EditPhone(button As String) As String
-    App.LoadReport("Northwest", "Cedar Agency", "Cedar River")
+    App.SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "", "C1ButtonOk")
     Dim shown As String = Nothing
-    AppSession.WhenShown("RibbonFormSpecifyContact",
+    App.WhenShown("RibbonFormSpecifyContact",
       Sub(dialog)
+        Dim phone = AppSession.Member(Of InputTextBox)(dialog, "txtPhone")
+        phone.BoundValue = "555-0199"
+        ' Enter in the field, which writes it to the report information.
+        Dim box = GetType(InputComponent).GetField("Ctl", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(phone)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, {New KeyEventArgs(Keys.Enter)})
+        Dim information = DirectCast(dialog.GetType().GetField("FormFPAReportInformation", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dialog),
+                                     Quarara.FPAnalysis.Domain.IFPAReportInformation)
         shown = AppSession.Member(Of InputTextBox)(dialog, "txtContactName").BoundValue & " " &
-                AppSession.Member(Of C1.Win.C1DynamicHelp.C1DynamicHelp)(dialog, "C1DynamicHelpTaskGuide").Text
-        AppSession.Member(Of InputTextBox)(dialog, "txtPhone").BoundValue = "555-0199"
+                AppSession.Member(Of C1.Win.C1DynamicHelp.C1DynamicHelp)(dialog, "C1DynamicHelpTaskGuide").Text & " " & information.Phone
         AppSession.Member(Of C1Button)(dialog, button).PerformClick()
       End Sub)
     App.Handle("RibbonButtonAppMenuSpecifyContact_Click", Nothing)
@@ -98,14 +105,14 @@ Public Class DialogTests
 
   <Fact>
   Public Sub SpecifyContactShowsTheContactAndOkSavesTheEdit()
-    Assert.Equal("Ben Cruz Documents/generalcontact.htm", EditPhone("C1ButtonOk"))
+    Assert.Equal("Ben Cruz Documents/generalcontact.htm 555-0199", EditPhone("C1ButtonOk"))
     Assert.Equal("555-0199", App.Scalar("SELECT Phone FROM Reports WHERE Id = 2"))
     Assert.Equal("555-0199", App.State.GetFPAReportInformation("R101").Phone)
   End Sub
 
   <Fact>
   Public Sub SpecifyContactCancelDiscardsTheEdit()
-    EditPhone("C1ButtonCancel")
+    Assert.EndsWith(" 555-0199", EditPhone("C1ButtonCancel"))
     Assert.Equal("555-0102", App.Scalar("SELECT Phone FROM Reports WHERE Id = 2"))
   End Sub
 

@@ -1,4 +1,5 @@
 Imports C1.Win.C1Ribbon
+Imports Quarara.FPAnalysis.ApplicationState
 
 Public Class MainWindowTests
   Implements IDisposable
@@ -15,7 +16,11 @@ Public Class MainWindowTests
   End Sub
 
   <Fact>
-  Public Sub StartShowsDatabaseUnavailableWithTabsAndMenuItemsDisabled()
+  Public Sub StartShowsAndClosesTheSplashThenDatabaseUnavailableWithTabsAndMenuItemsDisabled()
+    Dim splash = DirectCast(App.Context.SplashScreenManager.SplashForm, Form)
+    Assert.Equal("FP Analysis", AppSession.Member(Of Label)(splash, "ApplicationTitleLabel").Text)
+    Assert.Equal("Version 1.0.0.0", AppSession.Member(Of Label)(splash, "VersionLabel").Text)
+    Assert.True(splash.IsDisposed)
     Assert.Equal("Database Unavailable", App.Form.MainStatusDataSourceName)
     Assert.Equal("FP Analysis", App.Form.Text)
     Assert.False(App.Form.ApplicationMenuSelectOrganization.Enabled)
@@ -27,22 +32,17 @@ Public Class MainWindowTests
   End Sub
 
   <Fact>
-  Public Sub ChoosingADatabaseShowsItsNameAndEnablesSelectOrganization()
-    App.State.OpenDataSource(App.File)
-    App.State.UpdateUI()
+  Public Sub ChoosingADatabaseShowsItsNameAndATextFileLeavesTheDatabaseUnavailable()
+    App.ChooseDatabase(App.File)
+    Assert.IsType(Of StateApplicationDataReady)(App.Context.CurrentApplicationState)
     Assert.Equal(Path.GetFileName(App.File), App.Form.MainStatusDataSourceName)
     Assert.Equal(App.File, App.Form.MainStatusDataSourceToolTip)
     Assert.Equal("Select reporting organization", App.Form.MainStatusSelectedOrganization)
     Assert.True(App.Form.ApplicationMenuSelectOrganization.Enabled)
     Assert.False(App.Form.ApplicationMenuSpecifyContact.Enabled)
-  End Sub
-
-  <Fact>
-  Public Sub ChoosingATextFileLeavesTheDatabaseUnavailable()
-    Dim text = Path.GetTempFileName()
-    IO.File.WriteAllText(text, "not a database")
-    App.State.OpenDataSource(text)
-    App.State.UpdateUI()
+    IO.File.WriteAllText(App.File & ".txt", "not a database")
+    App.ChooseDatabase(App.File & ".txt")
+    Assert.IsType(Of StateApplicationNoData)(App.Context.CurrentApplicationState)
     Assert.Equal("Database Unavailable", App.Form.MainStatusDataSourceName)
     Assert.False(App.Form.ApplicationMenuSelectOrganization.Enabled)
   End Sub
@@ -58,7 +58,7 @@ Public Class MainWindowTests
   <Fact>
   Public Sub ExitAsksAndNoKeepsTheWindow()
     Dim asked As String = Nothing
-    AppSession.WhenShown("MessageBoxForm", Sub(box)
+    App.WhenShown("MessageBoxForm", Sub(box)
                                              asked = box.Text
                                              AppSession.Click(box, "No")
                                            End Sub)

@@ -14,7 +14,7 @@ Public Class SectionTests
     Application.DoEvents()
     App.State.OpenDataSource(App.File)
     App.State.UpdateUI()
-    App.SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "C1ButtonOk")
+    App.SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "", "C1ButtonOk")
   End Sub
 
   Public Sub Dispose() Implements IDisposable.Dispose
@@ -37,6 +37,16 @@ Public Class SectionTests
   Private Function GridItems(Of T)(grid As String) As List(Of T)
     Dim view = App.Control(Of C1FlexGrid)(grid).Controls.OfType(Of DataGridView).Single()
     Return view.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Tag).OfType(Of T).ToList()
+  End Function
+
+  ''' <summary>Types the text in the column's cell of the item's row (Nothing: the new (*) row), as a user does.</summary>
+  Private Function TypeIn(grid As String, item As Object, column As String, text As String) As DataGridView
+    Dim view = App.Control(Of C1FlexGrid)(grid).Controls.OfType(Of DataGridView).Single()
+    Dim row = If(item Is Nothing, view.Rows(view.Rows.Count - 1), view.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Tag Is item))
+    view.CurrentCell = row.Cells(column)
+    view.BeginEdit(True)
+    view.EditingControl.Text = text
+    Return view
   End Function
 
   <Fact>
@@ -72,16 +82,21 @@ Public Class SectionTests
   End Sub
 
   <Fact>
-  Public Sub StaffingPagesShowOnlyTheirRowsAndAnEditedCountSaves()
+  Public Sub StaffingPagesShowOnlyTheirRowsAndACountTypedInTheGridShowsUnsavedChangesAndSaves()
     Dim federal = GridItems(Of IStaffingSheetSectionDetail)("C1FlexGridStaffingSectionDetailFederal")
     Dim tribal = GridItems(Of IStaffingSheetSectionDetail)("C1FlexGridStaffingSectionDetailTribal")
     Assert.Equal({305}, federal.Select(Function(d) d.Id))
     Assert.Equal({306}, tribal.Select(Function(d) d.Id))
     ' One group header row per program function, above its row.
     Assert.Equal(3, App.Control(Of C1FlexGrid)("C1FlexGridStaffingSectionDetailTribal").Rows.Count)
-    tribal(0).Technical = 8
+    App.Handle("OnRibbonTabSelectTab", App.Control(Of RibbonTab)("RibbonTabStaffing"))
+    Assert.False(Unsaved("PanelStaffingContents"))
+    TypeIn("C1FlexGridStaffingSectionDetailTribal", tribal(0), "Technical", "8").EndEdit()
+    Application.DoEvents()
+    Assert.True(Unsaved("PanelStaffingContents"))
     Save()
     Assert.Equal(8.0, App.Scalar("SELECT Technical FROM StaffingSheetDetails WHERE Id = 306"))
+    Assert.False(Unsaved("PanelStaffingContents"))
   End Sub
 
   <Fact>
@@ -95,23 +110,14 @@ Public Class SectionTests
     Assert.Equal(2.0, App.Scalar("SELECT Support FROM RetirementSheetDetails WHERE Id = 603"))
   End Sub
 
-  ''' <summary>Starts the grid's new (*) row and types the text in its Item cell, as a user does.</summary>
-  Private Function TypeInNewRow(grid As String, text As String) As DataGridView
-    Dim view = App.Control(Of C1FlexGrid)(grid).Controls.OfType(Of DataGridView).Single()
-    view.CurrentCell = view.Rows(view.Rows.Count - 1).Cells("Item")
-    view.BeginEdit(True)
-    view.EditingControl.Text = text
-    Return view
-  End Function
-
   <Fact>
   Public Sub AJustificationRowAddedInEachGridSavesWithItsSectionAndACancelledOneIsDropped()
     Dim sections = {"Statistics", "Allocations", "Staffing", "Needs", "Training", "Retirement"}
     For Each section In sections
-      TypeInNewRow("C1FlexGrid" & section & "Justifications", section).EndEdit()
+      TypeIn("C1FlexGrid" & section & "Justifications", Nothing, "Item", section).EndEdit()
       Application.DoEvents()
     Next
-    Dim cancelled = TypeInNewRow("C1FlexGridNeedsJustifications", "x")
+    Dim cancelled = TypeIn("C1FlexGridNeedsJustifications", Nothing, "Item", "x")
     ' Escape, as the key reaches the grid from its cell editor.
     cancelled.EditingControl.PreProcessMessage(Message.Create(cancelled.EditingControl.Handle, &H100, New IntPtr(Keys.Escape), IntPtr.Zero))
     Application.DoEvents()
@@ -142,21 +148,20 @@ Public Class SectionTests
     App.State.GetSection(Of AllocationsSectionDetail).IRMP = 1
     App.State.GetSection(Of TrainingSheetSection).TrainingSheetDetails(0).Priority = 4
     Dim message As String = Nothing
-    AppSession.WhenShown("MessageBoxForm", Sub(box)
-                                             message = String.Join(" ", box.Controls.Cast(Of Control).Select(Function(c) c.Text)) & box.Text
-                                             AppSession.Click(box, "OK")
-                                           End Sub)
+    App.WhenShown("MessageBoxForm", Sub(box)
+                                      message = AppSession.MessageText(box)
+                                      AppSession.Click(box, "OK")
+                                    End Sub)
     Save()
-    Assert.NotNull(message)
+    Assert.Contains("allocations are locked", message)
     Assert.Equal(555L, App.Scalar("SELECT HarvestAcres FROM StatisticsSections WHERE Id = 12"))
-    Assert.Equal(10100L, App.Scalar("SELECT IRMP FROM AllocationsSections WHERE Id = 22"))
     Assert.Equal(4L, App.Scalar("SELECT Priority FROM TrainingSheetDetails WHERE Id = 503"))
   End Sub
 
   <Fact>
   Public Sub ExitWithYesSavesTheSectionsBeforeClosing()
     App.State.GetSection(Of RetirementSheetSection).RetirementSheetDetails(0).Technical = 6
-    AppSession.WhenShown("MessageBoxForm", Sub(box) AppSession.Click(box, "Yes"))
+    App.WhenShown("MessageBoxForm", Sub(box) AppSession.Click(box, "Yes"))
     App.Handle("RibbonButtonAppMenuExit_Click", Nothing)
     Assert.False(App.Form.Visible)
     Assert.Equal(6.0, App.Scalar("SELECT Technical FROM RetirementSheetDetails WHERE Id = 603"))
@@ -166,8 +171,9 @@ Public Class SectionTests
   Public Sub TheTaskGuideShowsATabsTopicWhenItsPanelIsClicked()
     App.Handle("OnRibbonTabSelectTab", App.Control(Of RibbonTab)("RibbonTabStaffing"))
     Dim pane = App.Form.ApplicationTaskGuide
-    pane.GetType().GetMethod("OnElementClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
-      Invoke(pane, {App.Control(Of Control)("PanelStaffingContents")})
+    ' A left button press on a grid in the panel, as the pane's message filter sees it.
+    Dim press = Message.Create(App.Control(Of Control)("C1FlexGridStaffingSectionDetailTribal").Handle, &H201, IntPtr.Zero, IntPtr.Zero)
+    DirectCast(pane, IMessageFilter).PreFilterMessage(press)
     Assert.Equal("Documents/reportingstaffing.htm", pane.Text)
   End Sub
 

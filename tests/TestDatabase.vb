@@ -1,5 +1,4 @@
 Imports Mono.Data.Sqlite
-Imports Quarara.Core.Data
 
 ''' <summary>
 ''' Makes a fresh database file from the shipped schema plus tests/data/seed.sql, with a unique
@@ -20,11 +19,6 @@ Public Module TestDatabase
       Next
     End Using
     Return file
-  End Function
-
-  ''' <summary>The DAL factory as the program creates it, pointed at the file.</summary>
-  Public Function Factory(file As String) As DalFactory
-    Return New DalFactory(New DalInformation()) With {.DataSourcePath = file}
   End Function
 
   ''' <summary>A value read straight from the file, beside the program's own data layer.</summary>

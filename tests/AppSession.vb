@@ -38,6 +38,9 @@ Public Class AppSession
 
   ''' <summary>Answers the file dialog of Choose FPA Database... with this file.</summary>
   Public Sub ChooseDatabase(file As String)
+    ' Mono's file dialog opens on the desktop folder when it has no last folder, and stops on a
+    ' modal warning where that folder is missing.
+    Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
     WhenShown("DialogForm", Sub(dialog)
                               dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
                               Click(dialog, "Open")

@@ -120,6 +120,7 @@ Public Class OrganizationSelector
         ' the cached region and period data.
         ResetRegionSelectionList()
         LoadRegionSelectionList()
+        SelectionForm.ReportPeriodListBox.ClearItems()
         LoadReportPeriodSelectionList()
     End Sub
 
@@ -128,8 +129,8 @@ Public Class OrganizationSelector
     ''' unselected.
     ''' </summary>
     Public Sub ResetRegionSelectionList()
-        ' Region items are kept; only the selection is cleared.
         SelectionForm.RegionListBox.SelectedIndex = -1
+        SelectionForm.RegionListBox.ClearItems()
         ResetAgencySelectionList()
     End Sub
 

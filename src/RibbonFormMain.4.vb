@@ -529,7 +529,7 @@ Partial Public Class RibbonFormMain
         ' Pressing Enter on the last item of the panel wraps the search back to the start of the
         ' panel.
         If currentIndex >= thisInputPanel.Items.Count - 1 Then
-            currentIndex = 0
+            currentIndex = -1
         End If
 
         ' Only items with TabStop set can receive focus from Enter, so labels and read-only totals

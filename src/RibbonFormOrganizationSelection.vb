@@ -39,10 +39,12 @@ Public Class RibbonFormOrganizationSelection
     End Sub
 
     Private Sub C1ComboBoxAgency_SelectedItemChanged(sender As Object, e As EventArgs) Handles C1ComboBoxAgency.SelectedItemChanged
+        If C1ComboBoxAgency.SelectedItem Is Nothing Then Exit Sub
         OrganizationSelector.SetSelectedAgency(C1ComboBoxAgency.SelectedItem.ToString)
     End Sub
 
     Private Sub C1ComboBoxReservation_SelectedItemChanged(sender As Object, e As EventArgs) Handles C1ComboBoxReservation.SelectedItemChanged
+        If C1ComboBoxReservation.SelectedItem Is Nothing Then Exit Sub
         OrganizationSelector.SetSelectedReservation(C1ComboBoxReservation.SelectedItem.ToString)
     End Sub
 

@@ -91,6 +91,11 @@ Public Class RibbonUIElementResolverHelper
                             uiElement = CType(parent, RibbonGallery).Items(nIndex - 1000)
                         End If
                     End If
+                ElseIf nIndex <> -1 Then
+                    ' Other drop-down types hold their Items directly, with no offset, as in IndexOf.
+                    uiElement = CType(parent, RibbonDropDownBase).Items(nIndex)
+                Else
+                    uiElement = CType(parent, RibbonDropDownBase).Items(name)
                 End If
             ElseIf TypeOf parent Is RibbonItemContainer Then
                 If nIndex <> -1 Then

@@ -44,6 +44,9 @@ Public Class DialogTests
     App.SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "", "C1ButtonCancel",
       Sub(dialog)
         AppSession.Pick(dialog, "C1ListRegions", "Southwest")
+        ' As the agency and reservation lists raise it when they are cleared.
+        AppSession.Handle(dialog, "C1ComboBoxAgency_SelectedItemChanged", dialog.AgencyComboBox)
+        AppSession.Handle(dialog, "C1ComboBoxReservation_SelectedItemChanged", dialog.ReservationComboBox)
         agencies = String.Join(",", dialog.AgencyComboBox.Items.Cast(Of Object))
         reservations = dialog.ReservationComboBox.Items.Count
         selected = dialog.OrganizationSelector.OrganizationIsSelected
@@ -61,22 +64,29 @@ Public Class DialogTests
   End Sub
 
   <Fact>
-  Public Sub AReservationWithNoReportShowsTheLoadErrorLogsItAndKeepsTheTabsDisabled()
+  Public Sub AReservationWithNoReportOrAReportMissingASectionShowsTheLoadErrorAndLogsIt()
     Dim log = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FPAnalysis.log")
     Dim logged = New FileInfo(log).Length
-    Dim title As String = Nothing
-    App.WhenShown("MessageBoxForm", Sub(box)
-                                      title = box.Text
-                                      AppSession.Click(box, "OK")
-                                    End Sub)
+    Dim titles As New List(Of String)
+    Dim answer = Sub(box As Form)
+                   titles.Add(box.Text)
+                   AppSession.Click(box, "OK")
+                 End Sub
+    App.WhenShown("MessageBoxForm", answer)
     App.SelectOrganization("Northwest", "Cedar Agency", "Bear Creek", "", "C1ButtonOk")
-    Assert.Equal("Load Report Error", title)
+    Assert.False(TabsEnabled())
+    App.Scalar("DELETE FROM AllocationsSections WHERE ReportID = 1")
+    App.WhenShown("MessageBoxForm", answer)
+    App.SelectOrganization("Northwest", "Cedar Agency", "Cedar River", "2023", "C1ButtonOk")
+    Assert.Equal({"Load Report Error", "Load Report Error"}, titles)
     Using reader As New StreamReader(New FileStream(log, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
       reader.BaseStream.Seek(logged, SeekOrigin.Begin)
+      Dim written = reader.ReadToEnd()
       Assert.Contains("ERROR Quarara.FPAnalysis.ApplicationState.FPAnalysisStateApplication - An error loading requested report data for Bear Creek 2024 has occurred." &
-                      Environment.NewLine & "System.InvalidOperationException: No FPA report exists for reservation 'R102'", reader.ReadToEnd())
+                      Environment.NewLine & "System.InvalidOperationException: No FPA report exists for reservation 'R102'", written)
+      Assert.Contains("Unable to load allocations section data for report." & Environment.NewLine &
+                      "System.InvalidOperationException: No allocations section exists for report 1.", written)
     End Using
-    Assert.False(TabsEnabled())
   End Sub
 
   ''' <summary>

@@ -32,6 +32,17 @@ Public Class MainWindowTests
   End Sub
 
   <Fact>
+  Public Sub TheFirstFormStateRefreshesBeforeTheWindowShowsAndAContextOnAMainFormInitializesWithNoSplash()
+    Using session As New AppSession()
+      session.Form.FormState.UpdateUI()
+    End Using
+    Using form As New RibbonFormMain(), context As New Quarara.FPAnalysis.Core.UI.WinForms.WinFormsApplicationContext(form)
+      context.Initialize(New StateApplicationLoading(context))
+      Assert.True(context.IsInitialized)
+    End Using
+  End Sub
+
+  <Fact>
   Public Sub ChoosingADatabaseShowsItsNameAndATextFileLeavesTheDatabaseUnavailable()
     App.ChooseDatabase(App.File)
     Assert.IsType(Of StateApplicationDataReady)(App.Context.CurrentApplicationState)

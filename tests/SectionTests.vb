@@ -69,7 +69,21 @@ Public Class SectionTests
     Assert.True(Number("numTotalRecurring").ReadOnly)
     Save()
     Assert.Equal(1L, App.Scalar("SELECT CentralOperations FROM AllocationsSections WHERE Id = 22"))
+    Assert.Equal(2, DirectCast(App.State.GetSection(Of AllocationsSectionDetail), IReportSection).ReportId)
+    Assert.True(ConnectionReleased())
   End Sub
+
+  ''' <summary>
+  ''' Whether the program's shared connection to the database closes once this last hold on it is
+  ''' released, that is, whether the loads and saves released theirs.
+  ''' </summary>
+  Private Function ConnectionReleased() As Boolean
+    Dim connection = GetType(RibbonFormMain).Assembly.GetType("System.Data.OleDb.OleDbConnection")
+    Dim manager As Object = GetType(Csla.Data.ConnectionManager(Of )).MakeGenericType(connection).GetMethod("GetManager").
+      Invoke(Nothing, {App.Context.DalFactory.CreateConnectionStringBuilder.ConnectionString, False})
+    manager.Dispose()
+    Return manager.Connection.State = ConnectionState.Closed
+  End Function
 
   <Fact>
   Public Sub AllTotalsAddTheirFieldsAndAnEmptyFieldCountsAsZero()

@@ -149,42 +149,49 @@ Namespace ApplicationState
         Return
       End Try
       ' Each section has its own Try so that one failure does not stop the rest. Any failure sets
-      ' the flag. If the fetch returned Nothing, every section fails here and sets the flag.
+      ' the flag and leaves that section empty, not holding an earlier report's section. If the
+      ' fetch returned Nothing, every section fails here and sets the flag.
       Try
         LoadStatisticsSection()
       Catch ex As Exception
         Logger.Error("Unable to load statistics section data for report.", ex)
         StateFPAReportSectionHasLoadError = True
+        StateStatisticsSection = Nothing
       End Try
       Try
         LoadAllocationsSection()
       Catch ex As Exception
         Logger.Error("Unable to load allocations section data for report.", ex)
         StateFPAReportSectionHasLoadError = True
+        StateAllocationsSection = Nothing
       End Try
       Try
         LoadStaffingSection()
       Catch ex As Exception
         Logger.Error("Unable to load staffing section data for report.", ex)
         StateFPAReportSectionHasLoadError = True
+        StateStaffingSection = Nothing
       End Try
       Try
         LoadNeedsSection()
       Catch ex As Exception
         Logger.Error("Unable to load needs section data for report.", ex)
         StateFPAReportSectionHasLoadError = True
+        StateNeedsSection = Nothing
       End Try
       Try
         LoadTrainingSection()
       Catch ex As Exception
         Logger.Error("Unable to load training section data for report.", ex)
         StateFPAReportSectionHasLoadError = True
+        StateTrainingSection = Nothing
       End Try
       Try
         LoadRetirementSection()
       Catch ex As Exception
         Logger.Error("Unable to load retirements section data for report.", ex)
         StateFPAReportSectionHasLoadError = True
+        StateRetirementsSection = Nothing
       End Try
     End Sub
 

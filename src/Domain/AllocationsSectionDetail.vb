@@ -26,12 +26,7 @@ Namespace Domain
     ''' </summary>
     Public Shared ReadOnly IdProperty As PropertyInfo(Of Integer) _
                            = RegisterProperty(Of Integer)(Function(c) c.Id)
-    ''' <summary>
-    ''' Through IReportSection this property also answers ReportId, so that interface's ReportId
-    ''' returns this row's Id and not the ReportID property below. Keep both Implements clauses in
-    ''' mind before renaming or splitting either property.
-    ''' </summary>
-    Public Property Id As Integer Implements IAllocationsSectionDetail.Id, IReportSection.ReportId
+    Public Property Id As Integer Implements IAllocationsSectionDetail.Id
       Get
         Return GetProperty(IdProperty)
       End Get
@@ -49,7 +44,7 @@ Namespace Domain
     ''' This is the report's id, set only when loading. It is distinct from Id, which is the section
     ''' row's own id.
     ''' </summary>
-    Public Property ReportID As Integer Implements IAllocationsSectionDetail.ReportID
+    Public Property ReportID As Integer Implements IAllocationsSectionDetail.ReportID, IReportSection.ReportId
       Get
         Return GetProperty(ReportIDProperty)
       End Get
@@ -634,7 +629,7 @@ Namespace Domain
         Using reader As New Csla.Data.SafeDataReader(dal.FetchAllocationsSectionForReportId(criteria.ReportId))
           ' Only the first row returned for the report is loaded, and any further rows are
           ' ignored. SafeDataReader turns database nulls into zero, so a null amount loads as 0.
-          reader.Read()
+          If Not reader.Read() Then Throw New InvalidOperationException($"No allocations section exists for report {criteria.ReportId}.")
           ' LoadProperty inside BypassPropertyChecks sets values without running rules or marking
           ' the object dirty. A freshly fetched object therefore starts clean.
           Using BypassPropertyChecks

@@ -115,7 +115,7 @@ Namespace Domain
       DetailDalFactory = criteria.DalFactory
       Using dal As Data.IFPAReportData = DetailDalFactory.CreateDataProvider(Of Data.IFPAReportData)(DetailDalFactory.CreateConnectionStringBuilder.ConnectionString)
         Using reader As New Csla.Data.SafeDataReader(dal.FetchStaffingSectionForReportId(criteria.ReportId))
-          reader.Read()
+          If Not reader.Read() Then Throw New InvalidOperationException($"No staffing sheet exists for report {criteria.ReportId}.")
           Using BypassPropertyChecks
             LoadProperty(IdProperty, reader.GetInt32("Id"))
             LoadProperty(ReportIDProperty, reader.GetInt32("ReportID"))

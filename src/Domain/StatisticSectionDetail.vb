@@ -472,7 +472,7 @@ Namespace Domain
       Using dal As Data.IFPAReportData = DetailDalFactory.CreateDataProvider(Of Data.IFPAReportData)(DetailDalFactory.CreateConnectionStringBuilder.ConnectionString)
         Using reader As New Csla.Data.SafeDataReader(dal.FetchStatisticsSectionForReportId(criteria.ReportId))
           ' Only the first row is loaded; a null column loads as 0.
-          reader.Read()
+          If Not reader.Read() Then Throw New InvalidOperationException($"No statistics section exists for report {criteria.ReportId}.")
           Using BypassPropertyChecks
             LoadProperty(IdProperty, reader.GetInt32("Id"))
             LoadProperty(ReportIDProperty, reader.GetInt32("ReportID"))

@@ -22,5 +22,11 @@ Namespace MainFormState
 
         End Sub
 
+        ''' <summary>
+        ''' With no ContentControl, there is no panel to enable.
+        ''' </summary>
+        Public Overrides Sub UpdateUI()
+        End Sub
+
     End Class
 End Namespace

@@ -56,6 +56,10 @@ Namespace C1.Win.C1List
       Quietly(Sub() _list.Items.Add(item))
     End Sub
 
+    Public Sub ClearItems()
+      Quietly(Sub() _list.Items.Clear())
+    End Sub
+
     Public Property SelectedIndex As Integer
       Get
         Return _list.SelectedIndex

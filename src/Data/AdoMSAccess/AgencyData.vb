@@ -24,7 +24,7 @@ Namespace Data.AdoMSAccess
     Public Function FetchInfoListForRegionCode(ByVal regionCode As String) As System.Data.IDataReader Implements IAgencyData.FetchInfoListForRegionCode
       ' False means the argument is the connection string itself, not a configured name. The
       ' manager is shared per connection string.
-      DataConnectionManager = ConnectionManager(Of System.Data.OleDb.OleDbConnection).GetManager(Me.ConnectionString, False)
+      If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of System.Data.OleDb.OleDbConnection).GetManager(Me.ConnectionString, False)
       Using cmd = DataConnectionManager.Connection.CreateCommand
         cmd.CommandType = CommandType.StoredProcedure
         cmd.CommandText = "GetAgencyListForRegionCode"

@@ -52,7 +52,7 @@ Public Class FPAReportData
     Public Function FetchForReservationCode(ByVal reservationCode As String) As IDataReader Implements IFPAReportData.FetchForReservationCode
         ' False tells GetManager that ConnectionString is the connection string itself, not the
         ' name of a configured one.
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetReportForReservation"
@@ -73,7 +73,7 @@ Public Class FPAReportData
     ''' <param name="periodId">The id of the period of the report</param>
     ''' <returns></returns>
     Public Function FetchForReservationCodeAndPeriod(ByVal reservationCode As String, ByVal periodId As Integer) As IDataReader Implements IFPAReportData.FetchForReservationCodeAndPeriod
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetReportForReservationAndPeriod"
@@ -94,7 +94,7 @@ Public Class FPAReportData
     ''' <param name="reservationCode">The reservation code of the report</param>
     ''' <returns></returns>
     Public Function FetchInformationForReservationCode(ByVal reservationCode As String) As IDataReader Implements IFPAReportData.FetchInformationForReservationCode
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetReportInformationForReservation"
@@ -110,7 +110,7 @@ Public Class FPAReportData
     ''' </summary>
     ''' <param name="data"></param>
     Public Sub UpdateInformation(ByVal data As Dictionary(Of String, Object)) Implements IFPAReportData.UpdateInformation
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             ' Only the query name is set here. The helper sets the command type and the
             ' parameters, then runs the command.
@@ -151,7 +151,7 @@ Public Class FPAReportData
     ''' <param name="reportId">The id of the report to fetch for</param>
     ''' <returns></returns>
     Public Function FetchStatisticsSectionForReportId(ByVal reportId As Integer) As IDataReader Implements IFPAReportData.FetchStatisticsSectionForReportId
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetStatisticsSectionForReportID"
@@ -166,7 +166,7 @@ Public Class FPAReportData
     ''' </summary>
     ''' <param name="data">A list containing the data for the section object.</param>
     Public Sub UpdateStatisticsSection(ByVal data As Dictionary(Of String, Object)) Implements IFPAReportData.UpdateStatisticsSection
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             ' The helper expects CommandText to be set already and adds the statistics parameters
             ' to this command.
@@ -235,7 +235,7 @@ Public Class FPAReportData
     ''' <param name="reportId"></param>
     ''' <returns></returns>
     Public Function FetchAllocationsSectionForReportId(ByVal reportId As Integer) As IDataReader Implements IFPAReportData.FetchAllocationsSectionForReportId
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetAllocationsSectionForReportID"
@@ -250,7 +250,7 @@ Public Class FPAReportData
     ''' </summary>
     ''' <param name="data"></param>
     Public Sub UpdateAllocationsSection(ByVal data As Dictionary(Of String, Object)) Implements IFPAReportData.UpdateAllocationsSection
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             ' The helper adds the allocation parameters to this command and runs it.
             cm.CommandText = "UpdateSectionAllocations"
@@ -310,7 +310,7 @@ Public Class FPAReportData
     ''' <param name="reportId"></param>
     ''' <returns></returns>
     Public Function FetchStaffingSectionForReportId(ByVal reportId As Integer) As IDataReader Implements IFPAReportData.FetchStaffingSectionForReportId
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetStaffingSectionSheetForReportID"
@@ -325,7 +325,7 @@ Public Class FPAReportData
     ''' <param name="sheetId"></param>
     ''' <returns></returns>
     Public Function FetchStaffingSectionSheetDetailForSheetId(ByVal sheetId As Integer) As IDataReader Implements IFPAReportData.FetchStaffingSectionSheetDetailForSheetId
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetStaffingSheetDetailsForSheetID"
@@ -340,7 +340,7 @@ Public Class FPAReportData
     ''' </summary>
     ''' <param name="data"></param>
     Public Sub UpdateStaffingSectionSheetDetail(ByVal data As Dictionary(Of String, Object)) Implements IFPAReportData.UpdateStaffingSectionSheetDetail
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             ' The helper adds the staffing detail parameters to this command and runs it.
             cm.CommandText = "UpdateStaffingSheetDetail"
@@ -375,7 +375,7 @@ Public Class FPAReportData
     ''' <param name="reportId"></param>
     ''' <returns></returns>
     Public Function FetchNeedsSectionForReportId(ByVal reportId As Integer) As IDataReader Implements IFPAReportData.FetchNeedsSectionForReportId
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetNeedsSectionSheetForReportId"
@@ -390,7 +390,7 @@ Public Class FPAReportData
     ''' <param name="sheetId"></param>
     ''' <returns></returns>
     Public Function FetchNeedsSectionSheetDetailsForSheetId(ByVal sheetId As Integer) As IDataReader Implements IFPAReportData.FetchNeedsSectionSheetDetailsForSheetId
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetNeedsSheetDetailsForSheetId"
@@ -405,7 +405,7 @@ Public Class FPAReportData
     ''' </summary>
     ''' <param name="data"></param>
     Public Sub UpdateNeedsSectionSheetDetail(ByVal data As Dictionary(Of String, Object)) Implements IFPAReportData.UpdateNeedsSectionSheetDetail
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             ' The helper adds the needs detail parameters to this command and runs it.
             cm.CommandText = "UpdateNeedsSheetDetail"
@@ -446,7 +446,7 @@ Public Class FPAReportData
     ''' <param name="reportId"></param>
     ''' <returns></returns>
     Public Function FetchTrainingSectionForReportId(ByVal reportId As Integer) As IDataReader Implements IFPAReportData.FetchTrainingSectionForReportId
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetTrainingSectionSheetForReportID"
@@ -461,7 +461,7 @@ Public Class FPAReportData
     ''' <param name="sheetId"></param>
     ''' <returns></returns>
     Public Function FetchTrainingSectionSheetDetailsForSheetId(ByVal sheetId As Integer) As IDataReader Implements IFPAReportData.FetchTrainingSectionSheetDetailsForSheetId
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetTrainingSheetDetailsForSheetID"
@@ -476,7 +476,7 @@ Public Class FPAReportData
     ''' </summary>
     ''' <param name="data"></param>
     Public Sub UpdateTrainingSectionSheetDetail(ByVal data As Dictionary(Of String, Object)) Implements IFPAReportData.UpdateTrainingSectionSheetDetail
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             ' The helper adds the training detail parameters to this command and runs it.
             cm.CommandText = "UpdateTrainingSheetDetail"
@@ -512,7 +512,7 @@ Public Class FPAReportData
     ''' <param name="reportId"></param>
     ''' <returns></returns>
     Public Function FetchRetirementSectionForReportId(ByVal reportId As Integer) As IDataReader Implements IFPAReportData.FetchRetirementSectionForReportId
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetRetirementSectionSheetForReportID"
@@ -527,7 +527,7 @@ Public Class FPAReportData
     ''' <param name="sheetId"></param>
     ''' <returns></returns>
     Public Function FetchRetirementSectionSheetDetailForSheetId(ByVal sheetId As Integer) As IDataReader Implements IFPAReportData.FetchRetirementSectionSheetDetailForSheetId
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetRetirementSheetDetailsForSheetID"
@@ -542,7 +542,7 @@ Public Class FPAReportData
     ''' </summary>
     ''' <param name="data"></param>
     Public Sub UpdateRetirementSectionSheetDetail(ByVal data As Dictionary(Of String, Object)) Implements IFPAReportData.UpdateRetirementSectionSheetDetail
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             ' The helper adds the retirement detail parameters to this command and runs it.
             cm.CommandText = "UpdateRetirementSheetDetail"
@@ -577,7 +577,7 @@ Public Class FPAReportData
     ''' <param name="sectionTypeId"></param>
     ''' <returns></returns>
     Public Function FetchJustificationsForReportIdAndSectionTypeId(ByVal reportId As Integer, ByVal sectionTypeId As Integer) As IDataReader Implements IFPAReportData.FetchJustificationsForReportIdAndSectionTypeId
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "GetJustificationsForReportAndSection"
@@ -593,7 +593,7 @@ Public Class FPAReportData
     ''' </summary>
     ''' <param name="id"></param>
     Public Sub DeleteJustification(ByVal id As Guid) Implements IFPAReportData.DeleteJustification
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             cm.CommandType = CommandType.StoredProcedure
             cm.CommandText = "DeleteJustification"
@@ -611,7 +611,7 @@ Public Class FPAReportData
     ''' </summary>
     ''' <param name="data"></param>
     Public Sub UpdateJustification(ByVal data As Dictionary(Of String, Object)) Implements IFPAReportData.UpdateJustification
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             ' The same helper as CreateJustification. Only the query name differs.
             cm.CommandText = "UpdateJustification"
@@ -624,7 +624,7 @@ Public Class FPAReportData
     ''' </summary>
     ''' <param name="data"></param>
     Public Sub CreateJustification(ByVal data As Dictionary(Of String, Object)) Implements IFPAReportData.CreateJustification
-        DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+        If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
         Using cm As OleDbCommand = DataConnectionManager.Connection.CreateCommand
             ' The same parameters as UpdateJustification, bound in the same order.
             cm.CommandText = "AddJustificationForReportAndSection"

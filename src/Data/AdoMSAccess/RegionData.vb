@@ -29,7 +29,7 @@ Namespace Data.AdoMSAccess
         Public Function FetchInfoList() As System.Data.IDataReader Implements IRegionData.FetchInfoList
             ' False means the string is used as the connection string itself, not as a
             ' configuration entry name.
-            DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(Me.ConnectionString, False)
+            If DataConnectionManager Is Nothing Then DataConnectionManager = ConnectionManager(Of OleDbConnection).GetManager(Me.ConnectionString, False)
             Using cmd As OleDbCommand = DataConnectionManager.Connection.CreateCommand()
                 cmd.CommandType = CommandType.StoredProcedure
                 cmd.CommandText = "GetRegionInfoList"

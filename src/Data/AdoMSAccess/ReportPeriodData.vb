@@ -17,7 +17,7 @@ Namespace Data.AdoMSAccess
         End Sub
 
         Public Function FetchInfoList() As IDataReader Implements IReportPeriodData.FetchInfoList
-            DataConnectionManager = Csla.Data.ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
+            If DataConnectionManager Is Nothing Then DataConnectionManager = Csla.Data.ConnectionManager(Of OleDbConnection).GetManager(ConnectionString, False)
 
             Using cmd = DataConnectionManager.Connection.CreateCommand
                 cmd.CommandType = CommandType.StoredProcedure

@@ -208,7 +208,7 @@ Namespace Core.UI.WinForms
     ''' Blocks and pumps messages until the splash screen reports that it is hidden.
     ''' </summary>
     Public Overridable Sub CloseSplashScreen()
-      With Me.ContextSplashScreenManager
+      With Me.SplashScreenManager
         .CloseSplashScreen()
         While .SplashVisible
           Application.DoEvents()

@@ -1,5 +1,4 @@
 Partial Class RibbonFormMain
-    Inherits C1.Win.C1Ribbon.C1RibbonForm
 
     Private WithEvents lblFreeUseIssued As C1.Win.C1InputPanel.InputLabel
     Private WithEvents numFreeUseIssued As C1.Win.C1InputPanel.InputNumericBox

@@ -1,8 +1,7 @@
 Partial Public Class RibbonFormMain
-    Inherits C1.Win.C1Ribbon.C1RibbonForm
 
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponentPart3()
+    Private Sub InitializeAllocationsPanel()
         '
         'C1InputPanelAllocationsContents
         '

@@ -5,13 +5,12 @@ Imports C1.Win.C1Input
 Imports C1.Win.C1SplitContainer
 
 Partial Public Class RibbonFormMain
-    Inherits C1.Win.C1Ribbon.C1RibbonForm
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponentPart5()
+    Private Sub InitializeBindingSourcesAndForm()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(RibbonFormMain))
         Me.C1SplitContainerStatisticsJustifications.Panels.Add(Me.C1SplitterPanelStatisticsJustifications)
         Me.C1SplitContainerStatisticsJustifications.Size = New System.Drawing.Size(751, 100)

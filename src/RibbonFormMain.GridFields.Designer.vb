@@ -8,8 +8,6 @@ Imports C1.Win.C1SplitContainer
 
 
 Partial Class RibbonFormMain
-    Inherits C1.Win.C1Ribbon.C1RibbonForm
-
 
     Private WithEvents RibbonButtonStaffingPageActionsSave As RibbonButton
 

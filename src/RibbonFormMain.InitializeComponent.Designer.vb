@@ -5,8 +5,6 @@ Imports C1.Win.C1DynamicHelp
 Imports C1.Win.C1Command
 
 Partial Public Class RibbonFormMain
-    Inherits C1.Win.C1Ribbon.C1RibbonForm
-    Implements IFPAnalysisMainForm
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -741,10 +739,10 @@ Partial Public Class RibbonFormMain
         Me.C1InputPanelStatisticsContents.Items.Add(Me.lblRoadMaintenanceCost)
         Me.C1InputPanelStatisticsContents.Items.Add(Me.numRoadMaintenanceCost)
         Me.C1InputPanelStatisticsContents.Items.Add(Me.lblActivities)
-        Call InitializeComponentPart2()
-        Call InitializeComponentPart3()
-        Call InitializeComponentPart4()
-        Call InitializeComponentPart5()
+        Call InitializeStatisticsPanel()
+        Call InitializeAllocationsPanel()
+        Call InitializeSectionPanels()
+        Call InitializeBindingSourcesAndForm()
     End Sub
 
 End Class

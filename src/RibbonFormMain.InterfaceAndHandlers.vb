@@ -11,8 +11,6 @@ Imports Quarara.FPAnalysis.ApplicationState
 Imports Csla
 
 Partial Public Class RibbonFormMain
-    Inherits C1RibbonForm
-    Implements IFPAnalysisMainForm
 
     Private WithEvents RibbonLabelAllocationsUnsavedChanges As RibbonLabel
     Private WithEvents RibbonLabelStatisticsUnsavedChanges As RibbonLabel

@@ -1,6 +1,4 @@
 Partial Class RibbonFormMain
-    Inherits C1.Win.C1Ribbon.C1RibbonForm
-    Implements IFPAnalysisMainForm
 
     Private WithEvents numFirePreparedness As C1.Win.C1InputPanel.InputNumericBox
     Private WithEvents numFireHazardReduction As C1.Win.C1InputPanel.InputNumericBox

@@ -1,11 +1,9 @@
 Partial Class RibbonFormMain
-    Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-#Region " Private Fields, Properties, and Methods - RibbonFormMain.Designer.vb "
-#Region " Properties "
+#Region " Private Fields "
 
     ' ============================================================================
-    '   Private Fields, Properties, and Methods
+    '   Private Fields
     ' ============================================================================
 
     Private WithEvents C1RibbonMain As C1.Win.C1Ribbon.C1Ribbon
@@ -47,9 +45,6 @@ Partial Class RibbonFormMain
     Private WithEvents RibbonGroupAllocationsPageActions As C1.Win.C1Ribbon.RibbonGroup
     Private WithEvents RibbonButtonAllocationsPageActionsSave As C1.Win.C1Ribbon.RibbonButton
 
-
-#End Region ' RibbonFormMain.Designer.vb
-
     Private WithEvents C1SplitContainerTaskGuide As C1.Win.C1SplitContainer.C1SplitContainer
 
     ' Statistics Page Fields
@@ -77,6 +72,6 @@ Partial Class RibbonFormMain
     Private WithEvents lblCommercialWoodlandVolume As C1.Win.C1InputPanel.InputLabel
     Private WithEvents numCommercialWoodlandVolume As C1.Win.C1InputPanel.InputNumericBox
 
-#End Region ' RibbonFormMain.Designer.vb
+#End Region
 
 End Class

@@ -10,12 +10,8 @@ Imports C1.Win.C1Ribbon
 Imports Quarara.Core.Data
 
 Partial Public Class RibbonFormMain
-    Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-#Region " Designer Fields "
-
-#End Region
-#Region " New Sections from wild "
+#Region " Section Binding and Saving "
     ''' <summary>
     ''' Called again after every save, so each step here must be safe to repeat. The tree is rebuilt
     ''' because the save may hand back a new section object.

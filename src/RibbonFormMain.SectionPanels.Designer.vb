@@ -1,11 +1,10 @@
 Partial Class RibbonFormMain
-    Inherits C1.Win.C1Ribbon.C1RibbonForm
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponentPart4()
+    Private Sub InitializeSectionPanels()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(RibbonFormMain))
         Me.C1DynamicHelpTaskGuide.SetHelpTopic(Me.PanelRetirementsContents, Nothing)
         Me.PanelRetirementsContents.Location = New System.Drawing.Point(4, 4)

@@ -1,6 +1,4 @@
 Partial Public Class RibbonFormMain
-    Inherits C1.Win.C1Ribbon.C1RibbonForm
-    Implements IFPAnalysisMainForm
 
     Private WithEvents lblTimberlandAAC As C1.Win.C1InputPanel.InputLabel
     Private WithEvents numTimberlandAAC As C1.Win.C1InputPanel.InputNumericBox

@@ -1,9 +1,7 @@
 Partial Public Class RibbonFormMain
-    Inherits C1.Win.C1Ribbon.C1RibbonForm
-    Implements IFPAnalysisMainForm
 
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponentPart2()
+    Private Sub InitializeStatisticsPanel()
         ' Statistics Contents
         Me.C1InputPanelStatisticsContents.Items.Add(Me.lblPlantedAcres)
         Me.C1InputPanelStatisticsContents.Items.Add(Me.numPlantedAcres)

@@ -33,8 +33,4 @@ Partial Public Class RibbonFormMain
   Private FormRetirementSectionBindingTree As Csla.Windows.BindingSourceNode
 
 #End Region
-
-#Region " Interface Properites "
-
-#End Region
 End Class

@@ -106,9 +106,8 @@ Public Class OrganizationSelector
             ThrowInvalidReportPeriodValue(period)
         End If
 
-        Dim reportPeriod As ReportPeriodInfoItem = (From MatchPeriod As ReportPeriodInfoItem In TheReportPeriodSelectionList
-                                                    Where MatchPeriod.ReportYear = CShort(period)).Single
-        TheSelectedPeriod = reportPeriod
+        TheSelectedPeriod = (From MatchPeriod As ReportPeriodInfoItem In TheReportPeriodSelectionList
+                             Where MatchPeriod.ReportYear = CShort(period)).Single
     End Sub
 
     Private Sub ThrowInvalidReportPeriodValue(ByVal period As String)

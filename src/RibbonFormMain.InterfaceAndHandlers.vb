@@ -47,8 +47,8 @@ Partial Public Class RibbonFormMain
             System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath) & "\FPAnalysisT1.chm"
         C1DynamicHelpTaskGuide.Resolver = New DynamicHelpCustomUIElementResolver()
 
-        mapItem.HelpTopicTrigger = CType(0, C1.Win.C1DynamicHelp.HelpTopicTrigger)
-        mapItem.ItemType = CType(0, C1.Win.C1DynamicHelp.MapItemType)
+        mapItem.HelpTopicTrigger = C1.Win.C1DynamicHelp.HelpTopicTrigger.[Default]
+        mapItem.ItemType = C1.Win.C1DynamicHelp.MapItemType.Normal
         mapItem.ShowDefaultTopicFirst = True
         ' The topic is attached to the form itself, with Introduction.htm as its default page.
         mapItem.UIElement = Me
@@ -540,9 +540,9 @@ Partial Public Class RibbonFormMain
             End If
 
             For k = 0 To thisInputPanel.Items.Count - 1
-                Dim component2 As InputComponent = thisInputPanel.Items(k)
-                If component2.TabStop Then
-                    component2.Focus()
+                Dim componentFromStart As InputComponent = thisInputPanel.Items(k)
+                If componentFromStart.TabStop Then
+                    componentFromStart.Focus()
                     Exit For
                 End If
             Next
@@ -654,10 +654,8 @@ Partial Public Class RibbonFormMain
     End Sub
 
     Private Sub BindUIStaffingSection()
-        Dim staffFilterFederal As String() = {"Federal"}
-        Dim staffFilterFederalValue As New ValueFilter With {.ShowValues = staffFilterFederal}
-        Dim staffFilterTribal As String() = {"Tribal"}
-        Dim staffFilterTribalValue As New ValueFilter With {.ShowValues = staffFilterTribal}
+        Dim staffFilterFederalValue As New ValueFilter With {.ShowValues = {"Federal"}}
+        Dim staffFilterTribalValue As New ValueFilter With {.ShowValues = {"Tribal"}}
 
         ' Only rows whose TypeName is exactly "Federal" are shown here; the tribal grid below uses
         ' "Tribal". Each grid shows only its half of the section's rows.

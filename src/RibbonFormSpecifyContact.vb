@@ -48,7 +48,7 @@ Public Class RibbonFormSpecifyContact
         ' The double cast requires the report to be the concrete FPAReportInformation; any other
         ' IFPAReportInformation implementation throws InvalidCastException here. Running at Load
         ' ties the OK (save) and Cancel actions to this object.
-        CslaActionExtenderFPAReportInformation.ResetActionBehaviors(CType(CType(Me.FormFPAReportInformation, FPA_Domain.FPAReportInformation), Csla.Core.ISavable))
+        CslaActionExtenderFPAReportInformation.ResetActionBehaviors(CType(Me.FormFPAReportInformation, FPA_Domain.FPAReportInformation))
 
     End Sub
 End Class

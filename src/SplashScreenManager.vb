@@ -71,7 +71,7 @@ Public Class SplashScreenManager
         If TryCast(splashScreen, Form) Is Nothing Then
             ThrowSplashScreenConstructorParamaterIsNotCastableToForm(splashScreen)
         End If
-        Me.ManagedSplashScreen = DirectCast(DirectCast(splashScreen, Object), Form)
+        Me.ManagedSplashScreen = DirectCast(splashScreen, Form)
     End Sub
 
     Public Sub New()
@@ -100,13 +100,13 @@ Public Class SplashScreenManager
 
     Public Property SplashForm As ISplashScreen Implements ISplashScreenManager.SplashForm
         Get
-            Return DirectCast(DirectCast(Me.ManagedSplashScreen, Object), ISplashScreen)
+            Return DirectCast(Me.ManagedSplashScreen, ISplashScreen)
         End Get
         Set(value As ISplashScreen)
             If TryCast(value, Form) Is Nothing Then
                 ThrowSplashScreenPropertyAssignmentIsNotCastableToForm(value)
             End If
-            Me.ManagedSplashScreen = DirectCast(DirectCast(value, Object), Form)
+            Me.ManagedSplashScreen = DirectCast(value, Form)
         End Set
     End Property
 
@@ -167,7 +167,7 @@ Public Class SplashScreenManager
 
 #Region " Event Handlers "
 
-    Private Sub ContextSplashTimer_Tick(sender As Object, e As EventArgs) Handles SplashShowTimer.Tick
+    Private Sub SplashShowTimer_Tick(sender As Object, e As EventArgs) Handles SplashShowTimer.Tick
         ' Counts every tick, even after the form closes, because the timer is never disabled
         ' in this class.
         Me.SplashDisplaySecondsCount += 1

@@ -32,26 +32,26 @@ Namespace Domain
         End Set
       End Property
 
-      Public Shared ReadOnly CodeProperty As PropertyInfo(Of String) = RegisterProperty(Of String)(Function(c) c.Code)
-      Public Property Code As String
+      Public Shared ReadOnly RegionCodeProperty As PropertyInfo(Of String) = RegisterProperty(Of String)(Function(c) c.RegionCode)
+      Public Property RegionCode As String
         Get
-          Return ReadProperty(CodeProperty)
+          Return ReadProperty(RegionCodeProperty)
         End Get
         Private Set(value As String)
-          LoadProperty(CodeProperty, value)
+          LoadProperty(RegionCodeProperty, value)
         End Set
       End Property
 
-      Public Sub New(dalFactory As IDalFactory, code As String)
+      Public Sub New(dalFactory As IDalFactory, regionCode As String)
         Me.DalFactory = dalFactory
-        Me.Code = code
+        Me.RegionCode = regionCode
       End Sub
     End Class
 
     Private Sub DataPortal_Fetch(criteria As AgencyInfoListCriteria)
       Dim factory As IDalFactory = criteria.DalFactory
       Using dal As Data.IAgencyData = factory.CreateDataProvider(Of Data.IAgencyData)(factory.CreateConnectionStringBuilder.ConnectionString)
-        Using reader As New Csla.Data.SafeDataReader(dal.FetchInfoListForRegionCode(criteria.Code))
+        Using reader As New Csla.Data.SafeDataReader(dal.FetchInfoListForRegionCode(criteria.RegionCode))
           IsReadOnly = False
           While reader.Read()
             Add(DataPortal.FetchChild(Of AgencyInfoItem)(reader))

@@ -473,8 +473,7 @@ Namespace Domain
     ''' </summary>
     ''' <param name="id">The Id of the SectionDetail to retrieve.</param>
     Public Shared Function GetAllocationsSectionDetail(dalFactory As IDalFactory, id As Integer) As AllocationsSectionDetail
-      Dim criteria As New AllocationsSectionDetailCriteria(dalFactory, id)
-      Return DataPortal.Fetch(Of AllocationsSectionDetail)(criteria)
+      Return DataPortal.Fetch(Of AllocationsSectionDetail)(New AllocationsSectionDetailCriteria(dalFactory, id))
     End Function
     ''' <summary>
     ''' Fetches the single allocations section belonging to a report, using the report id rather
@@ -482,8 +481,7 @@ Namespace Domain
     ''' </summary>
     Public Shared Function GetAllocationsSectionDetailForReportId(dalFactory As IDalFactory, reportId As Integer) As AllocationsSectionDetail
       ' This criteria type selects the DataPortal_Fetch overload that loads by report id.
-      Dim criteria As New AllocationSectionDetailForReportCriteria(dalFactory, reportId)
-      Return DataPortal.Fetch(Of AllocationsSectionDetail)(criteria)
+      Return DataPortal.Fetch(Of AllocationsSectionDetail)(New AllocationSectionDetailForReportCriteria(dalFactory, reportId))
     End Function
 
     ''' <summary>

@@ -32,26 +32,26 @@ Namespace Domain
         End Set
       End Property
 
-      Public Shared ReadOnly CodeProperty As PropertyInfo(Of String) = RegisterProperty(Of String)(Function(c) c.Code)
-      Public Property Code As String
+      Public Shared ReadOnly AgencyCodeProperty As PropertyInfo(Of String) = RegisterProperty(Of String)(Function(c) c.AgencyCode)
+      Public Property AgencyCode As String
         Get
-          Return ReadProperty(CodeProperty)
+          Return ReadProperty(AgencyCodeProperty)
         End Get
         Private Set(value As String)
-          LoadProperty(CodeProperty, value)
+          LoadProperty(AgencyCodeProperty, value)
         End Set
       End Property
 
-      Public Sub New(dalFactory As IDalFactory, code As String)
+      Public Sub New(dalFactory As IDalFactory, agencyCode As String)
         Me.DalFactory = dalFactory
-        Me.Code = code
+        Me.AgencyCode = agencyCode
       End Sub
     End Class
 
     Private Sub DataPortal_Fetch(criteria As ReservationInfoListCriteria)
       Dim factory As IDalFactory = criteria.DalFactory
       Using dal As Data.IReservationData = factory.CreateDataProvider(Of Data.IReservationData)(factory.CreateConnectionStringBuilder.ConnectionString)
-        Using reader As New Csla.Data.SafeDataReader(dal.FetchInfoListForAgencyCode(criteria.Code))
+        Using reader As New Csla.Data.SafeDataReader(dal.FetchInfoListForAgencyCode(criteria.AgencyCode))
           IsReadOnly = False
           While reader.Read()
             Add(DataPortal.FetchChild(Of ReservationInfoItem)(reader))
